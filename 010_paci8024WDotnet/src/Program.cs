@@ -1,0 +1,18 @@
+using System;
+using System.Windows.Forms;
+
+namespace pac_i8024W_Dotnet
+{
+    static class Program
+    {
+        /// <summary>
+        /// The main entry point for the application.
+        /// </summary>
+        [MTAThread]
+        static void Main()
+        {
+            // Blocks until the form closes or Exit is pressed.
+            Application.Run(new Form1());
+        }
+    }
+}
