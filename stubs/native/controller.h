@@ -1,0 +1,37 @@
+/* Stand-in for the embedded controller itself, for the native driver stand-ins: which slots hold
+   a module, what the field gives the analog inputs, and the line that each output written to a
+   module prints on standard error. Twin of stubs/Common/Controller.cs. */
+#ifndef CONTROLLER_H
+#define CONTROLLER_H
+#include <stdio.h>
+#include <stdlib.h>
+#include <string.h>
+
+/* Slots 0 to 7 hold a module, except those listed in PAC_EMPTY_SLOTS (comma-separated). */
+static inline int has_module(int slot)
+{
+    const char *e = getenv("PAC_EMPTY_SLOTS");
+    char *end;
+    if (slot < 0 || slot > 7) return 0;
+    while (e && *e) {
+        long s = strtol(e, &end, 10);
+        if (end != e && s == slot) return 0;
+        e = strchr(end, ',');
+        if (e) e++;
+    }
+    return 1;
+}
+
+/* Volts at analog input channel ch: the ch-th value of PAC_AI, 0 where there is none. */
+static inline double analog_input(int ch)
+{
+    const char *e = getenv("PAC_AI");
+    int i;
+    if (!e || ch < 0) return 0;
+    for (i = 0; i < ch && e; i++) {
+        e = strchr(e, ',');
+        if (e) e++;
+    }
+    return e ? atof(e) : 0;
+}
+#endif
