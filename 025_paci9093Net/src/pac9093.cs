@@ -428,14 +428,14 @@ namespace pac_i9093Net
         private static string AscArr2Str(byte[] b)
         {
             // Each ASCII byte is widened to a two-byte UTF-16 code unit before decoding. For
-            // example, the 32 bytes of the date buffer become 64 UTF-16 bytes. Zero bytes in the
-            // buffer turn into '\0' characters, because nothing trims them.
+            // example, the 32 bytes of the date buffer become 64 UTF-16 bytes, all decoded. The
+            // zero bytes after the text are trimmed.
             return (System.Text.Encoding.Unicode.GetString(System.Text.Encoding.Convert(System.Text.Encoding.ASCII,
                                                                                         System.Text.Encoding.Unicode,
                                                                                         b
                                                                                        ),
                                                            0,
-                                                           b.Length)
+                                                           2 * b.Length).TrimEnd('\0')
                    );
         }
 
