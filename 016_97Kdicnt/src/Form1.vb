@@ -52,6 +52,19 @@ Public Class Form1
 	End Sub
 
 	Private Sub button3_Click(ByVal sender As Object, ByVal e As EventArgs) Handles button3.Click
+		Dim slot As Integer = cmbSlot.Text
+		Dim nCH As Integer = txtChannel.Text
+		Dim nDICNTCH As Integer = txtDICNTChannel.Text
 
+		Dim handle As IntPtr = UART.Open("")
+		Dim bRtn As Boolean = PAC_IO.ClearDICNT(handle, slot, nDICNTCH, nCH)
+		UART.Close(handle)
+
+		If bRtn = False Then
+			Dim ecode As UInteger = ErrHandling.GetLastError()
+			MessageBox.Show(CType(ecode, ErrCode).ToString() + vbLf + "Error Code: 0x" + ecode.ToString("X"))
+		Else
+			textBox1.Text = "0"
+		End If
 	End Sub
 End Class

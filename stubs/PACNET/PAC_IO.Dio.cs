@@ -19,9 +19,11 @@ namespace PACNET
             return true;
         }
 
-        // Every change of a slot's outputs passes here: the DO word is kept and printed.
+        // Every change of a slot's outputs passes here: the DO word is kept and printed, and the
+        // inputs wired to it move their latches and counters.
         internal static void SetDO(State s, int slot, uint value)
         {
+            InputsChange(s, slot, (uint)s[slot + ".do"], value);
             s[slot + ".do"] = value;
             Controller.Output("DO", slot, "all", "0x" + value.ToString("X"));
         }
