@@ -1,5 +1,6 @@
 using System;
 using System.Windows.Forms;
+using pac_i8172AI;
 
 namespace pac_i8172W_Dotnet
 {
