@@ -16,5 +16,4 @@ public partial class AITests
         Combo("cboModule").SelectedIndex = 1;
         Assert.Equal(2, Combo("cboPort").Items.Count);
     }
-
 }
