@@ -1,14 +1,15 @@
 #!/usr/bin/env bash
-# Builds every project, then runs each test assembly under Mono in Xvfb, one process each, and
-# ends with the line "N passed, N failed".
+# Builds every project, then runs each test assembly under Mono in one Xvfb, one process each,
+# and ends with the line "N passed, N failed".
 set -u
 cd "$(dirname "$0")"
+[ -n "${TEST_XVFB:-}" ] || TEST_XVFB=1 exec xvfb-run -a -s "-screen 0 1280x1024x24" "$0" "$@"
 dotnet build build.proj -nologo -v q || { echo "0 passed, 1 failed"; exit 1; }
 runner=$(ls "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 export MONO_IOMAP=all
 passed=0 failed=0
 for dll in tests/*/bin/Debug/*.Tests.dll; do
-    out=$(xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" "$dll" -parallel none -noappdomain 2>&1)
+    out=$(mono "$runner" "$dll" -parallel none -noappdomain 2>&1)
     echo "$out"
     line=$(echo "$out" | grep -E '^ +[^ ]+ +Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+, Skipped: [0-9]+' | tail -1)
     if [ -z "$line" ]; then failed=$((failed + 1)); continue; fi
