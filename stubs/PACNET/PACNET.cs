@@ -63,6 +63,7 @@ namespace PACNET
         }
 
         // Opens the state for a call on a slot: false, with the ErrCode set, where the slot holds no module.
+        // The slot's WDT is checked first, so that every call sees an expiry that has passed.
         public static bool Open(int slot, out State state)
         {
             state = null;
@@ -73,6 +74,7 @@ namespace PACNET
             }
             ErrHandling.SetLastError(ErrCode.NoError);
             state = new State();
+            PAC_IO.WdtExpired(state, slot);
             return true;
         }
 

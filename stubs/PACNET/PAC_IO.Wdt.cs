@@ -69,13 +69,14 @@ namespace PACNET
             }
         }
 
-        // An enabled WDT expires once its timeout passes without a refresh; it stays expired until
-        // it is reset or configured again.
+        // An enabled WDT expires once its timeout passes without a refresh, putting the slot's safe
+        // value on its DO; it stays expired until it is reset or configured again.
         internal static bool WdtExpired(State s, int slot)
         {
             if (s[slot + ".wdt.expired"] != 0) return true;
             if (s[slot + ".wdt.enable"] == 0 || State.Now - s[slot + ".wdt.refreshed"] <= s[slot + ".wdt.timeout"] * 1000) return false;
             s[slot + ".wdt.expired"] = 1;
+            SetDO(s, slot, (uint)s[slot + ".safe.do"]);
             return true;
         }
     }
