@@ -179,6 +179,7 @@ CloseConnection:
                 Byactivated = False
                 ckB(i).Checked = True
                 Byactivated = True
+                pwmStartBit(i) = 1
             Else
 
                 lbP(i).Text = "OFF"
@@ -186,6 +187,7 @@ CloseConnection:
                 Byactivated = False
                 ckB(i).Checked = False
                 Byactivated = True
+                pwmStartBit(i) = 0
             End If
 
             If mybitstatusAF(i) = 1 Then
