@@ -10,6 +10,8 @@ export MONO_IOMAP=all
 passed=0 failed=0
 for dll in tests/*/bin/Debug/*.Tests.dll; do
     out=$(mono "$runner" "$dll" -parallel none -noappdomain 2>&1)
+    # Where the X server did not take the connection at once, the assembly runs again.
+    if echo "$out" | grep -q 'Could not open display'; then sleep 2; out=$(mono "$runner" "$dll" -parallel none -noappdomain 2>&1); fi
     echo "$out"
     line=$(echo "$out" | grep -E '^ +[^ ]+ +Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+, Skipped: [0-9]+' | tail -1)
     if [ -z "$line" ]; then failed=$((failed + 1)); continue; fi
