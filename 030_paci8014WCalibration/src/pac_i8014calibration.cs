@@ -1,5 +1,6 @@
 using System;
 using System.Windows.Forms;
+using pac8014cal = pac_i8014WNetCli.pac_i8014WCli;
 
 namespace pac_i8014W_Calibration
 {
@@ -106,7 +107,7 @@ namespace pac_i8014W_Calibration
             lbOffset.Text = bOffset.ToString();
 
             // Test Load Default GainOffset
-            pac8014cal.LANNOTRA.pac_i8014W_LoadDefaultSetting(slotIndex, gain, ref hGain, ref bOffset, bGainCalibrated);
+            pac8014cal.LoadDefaultSetting(slotIndex, gain, ref hGain, ref bOffset, bGainCalibrated);
             lbdefaultGain.Text = hGain.ToString();
             lbdefaultOffset.Text = bOffset.ToString();   
         }
@@ -253,7 +254,7 @@ namespace pac_i8014W_Calibration
             Int16 bOffset = 0;
 
             // Save new Calibration parameter
-            pac8014cal.LANNOTRA.pac_i8014W_SetGainOffset_Info(slotIndex, gain, saveGain, saveOffset);
+            pac8014cal.SetGainOffset_Info(slotIndex, gain, saveGain, saveOffset);
             pac8014WNet.pac8014W.ReadGainOffset(slotIndex, gain, ref hValue, ref bOffset);
             lbGain.Text = hValue.ToString();
             lbOffset.Text = bOffset.ToString();
@@ -266,9 +267,9 @@ namespace pac_i8014W_Calibration
             Int16 bOffset = 0;
 
             // Recover Default Value;
-            pac8014cal.LANNOTRA.pac_i8014W_LoadDefaultSetting(slotIndex, gain, ref hValue, ref bOffset, bflag);
-            pac8014cal.LANNOTRA.pac_i8014W_SetGainOffset_Info(slotIndex, gain, hValue, bOffset);
-            pac8014cal.LANNOTRA.pac_i8014W_RecoverDefaultSetting(slotIndex, 0);
+            pac8014cal.LoadDefaultSetting(slotIndex, gain, ref hValue, ref bOffset, bflag);
+            pac8014cal.SetGainOffset_Info(slotIndex, gain, hValue, bOffset);
+            pac8014cal.RecoverDefaultSetting(slotIndex);
 
             // Readback GetGainOffset();
             pac8014WNet.pac8014W.ReadGainOffset(slotIndex, gain, ref hValue, ref bOffset);

@@ -23,6 +23,10 @@ namespace pac_i8014WNetCli {
             LANNOTRA.pac_i8014W_SetGainOffset_Info(slot, Gain, GainValue, offsetValue);
         }
 
+        public static void SetChannelGain(short slot, short ch, short Gain) {
+            LANNOTRA.pac_i8014W_SetChannelGain(slot, ch, Gain);
+        }
+
         /// <summary>
         /// P/Invoke declarations mirror the native export signatures exactly; changing a parameter
         /// type or order breaks marshalling.
@@ -38,6 +42,8 @@ namespace pac_i8014WNetCli {
             public static extern short pac_i8014W_RecoverDefaultSetting(short slot);
             [DllImport("pac_i8014W.dll")]
             public static extern short pac_i8014W_SetGainOffset_Info(short slot, short Gain, ushort GainValue, short offsetValue);
+            [DllImport("pac_i8014W.dll")]
+            public static extern short pac_i8014W_SetChannelGain(short slot, short ch, short Gain);
         }
     }
 }

@@ -1,5 +1,6 @@
 using System;
 using System.Windows.Forms;
+using Form1 = pac_i8014W_Calibration.pac_i8014calibration;
 
 namespace pac_i8014W_Utility
 {

@@ -28,6 +28,7 @@ struct module {
     double rate, start;
     int running, latched;
     long made, taken;               /* samples that entered the FIFO since the start, and read */
+    short single_ch, single_range;  /* where single samples come from; -1 for none */
 };
 
 static struct module modules[8];
@@ -55,6 +56,7 @@ static struct module *module(short slot)
     m = &modules[slot];
     if (!m->ready) {
         for (r = 0; r < RANGES; r++) { m->gain[r] = factory_gain[r]; m->offset[r] = factory_offset[r]; }
+        m->single_ch = -1;
         m->ready = 1;
     }
     return m;
@@ -84,7 +86,7 @@ static void fill(struct module *m)
 }
 
 /* Takes up to count samples out of the FIFO; sample k comes from entry k of the scan list, in
-   turn. */
+   turn. With no scan running and the FIFO empty, single samples of the SetChannelGain channel. */
 static int take(struct module *m, short *data, int count)
 {
     int n, i;
@@ -93,6 +95,8 @@ static int take(struct module *m, short *data, int count)
     n = m->made - m->taken < count ? (int)(m->made - m->taken) : count;
     for (i = 0; i < n; i++, m->taken++)
         data[i] = raw_code(m->ch[m->taken % m->count], m->range[m->taken % m->count]);
+    if (n == 0 && !m->running && m->single_ch >= 0)
+        for (n = 0; n < count; n++) data[n] = raw_code(m->single_ch, m->single_range);
     pthread_mutex_unlock(&lock);
     return n;
 }
@@ -207,6 +211,88 @@ short pac_i8014W_CalibrateData(short slot, short r, short raw, float *value)
 {
     struct module *m = module(slot);
     if (!m || r < 0 || r >= RANGES) return ST_ERROR;
-    *value = (float)(calibrated(m, r, raw) * full_scale[r] / 32768);
+    *value = (float)(clamp(calibrated(m, r, raw)) * full_scale[r] / 32768);
     return 0;
+}
+
+/* The version of this library, and the module's firmware versions. */
+short pac_i8014W_LibVersion(void)
+{
+    return 0x0100;
+}
+
+short pac_i8014W_FirmwareVer_L1(short slot)
+{
+    return module(slot) ? 1 : ST_ERROR;
+}
+
+short pac_i8014W_FirmwareVer_L2(short slot)
+{
+    return module(slot) ? 2 : ST_ERROR;
+}
+
+/* The factory gain and offset of range r (where they are kept, registry_type, is one place here). */
+short pac_i8014W_LoadDefaultSetting(short slot, short r, unsigned short *gain, short *offset, short registry_type)
+{
+    if (!module(slot) || r < 0 || r >= RANGES) return ST_ERROR;
+    *gain = factory_gain[r];
+    *offset = factory_offset[r];
+    return 0;
+}
+
+/* Stores the gain and offset that range r applies from now on. */
+short pac_i8014W_SetGainOffset_Info(short slot, short r, unsigned short gain, short offset)
+{
+    struct module *m = module(slot);
+    if (!m || r < 0 || r >= RANGES) return ST_ERROR;
+    m->gain[r] = gain;
+    m->offset[r] = offset;
+    return 0;
+}
+
+short pac_i8014W_ReadGainOffset(short slot, short r, unsigned short *gain, short *offset)
+{
+    struct module *m = module(slot);
+    if (!m || r < 0 || r >= RANGES) return ST_ERROR;
+    *gain = m->gain[r];
+    *offset = m->offset[r];
+    return 0;
+}
+
+/* The factory values back for every range of the slot. */
+short pac_i8014W_RecoverDefaultSetting(short slot)
+{
+    struct module *m = module(slot);
+    int r;
+    if (!m) return ST_ERROR;
+    for (r = 0; r < RANGES; r++) pac_i8014W_SetGainOffset_Info(slot, r, factory_gain[r], factory_offset[r]);
+    return 0;
+}
+
+/* The channel and range that single FIFO samples come from. */
+short pac_i8014W_SetChannelGain(short slot, short ch, short r)
+{
+    struct module *m = module(slot);
+    if (!m || r < 0 || r >= RANGES) return ST_ERROR;
+    m->single_ch = ch;
+    m->single_range = r;
+    return 0;
+}
+
+/* Calibrated code of channel ch on range r. */
+short pac_i8014W_ReadAIHex(short slot, short ch, short r, short *code)
+{
+    struct module *m = module(slot);
+    if (!m || r < 0 || r >= RANGES) return ST_ERROR;
+    *code = clamp(calibrated(m, r, raw_code(ch, r)));
+    return 0;
+}
+
+/* Volts (mA) of channel ch on range r, calibrated. */
+short pac_i8014W_ReadAI(short slot, short ch, short r, float *value)
+{
+    short code;
+    short ret = pac_i8014W_ReadAIHex(slot, ch, r, &code);
+    if (ret == 0) *value = (float)(code * full_scale[r] / 32768);
+    return ret;
 }

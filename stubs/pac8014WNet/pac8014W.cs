@@ -33,5 +33,26 @@ namespace pac8014WNet
 
         [DllImport(Driver, EntryPoint = "pac_i8014W_CalibrateData")]
         public static extern short CalibrateData(short slot, short gain, short hexValue, ref float value);
+
+        [DllImport(Driver, EntryPoint = "pac_i8014W_LibVersion")]
+        public static extern short LibVersion();
+
+        [DllImport(Driver, EntryPoint = "pac_i8014W_FirmwareVer_L1")]
+        public static extern short FirmwareVer_L1(short slot);
+
+        [DllImport(Driver, EntryPoint = "pac_i8014W_FirmwareVer_L2")]
+        public static extern short FirmwareVer_L2(short slot);
+
+        [DllImport(Driver, EntryPoint = "pac_i8014W_ReadGainOffset")]
+        public static extern short ReadGainOffset(short slot, short gain, ref ushort gainValue, ref short offsetValue);
+
+        [DllImport(Driver, EntryPoint = "pac_i8014W_ReadAI")]
+        public static extern short ReadAI(short slot, short ch, short gain, ref float value);
+
+        [DllImport(Driver, EntryPoint = "pac_i8014W_ReadAIHex")]
+        public static extern short ReadAIHex(short slot, short ch, short gain, ref short hexValue);
+
+        [DllImport(Driver, EntryPoint = "pac_i8014W_ClearFIFO")]
+        public static extern short ClearFIFO(short slot);
     }
 }
