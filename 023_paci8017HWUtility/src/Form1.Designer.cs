@@ -1456,7 +1456,7 @@ namespace pac_i8017HW_Utility
         public static string GetAppPath()
         {
             string dppath = System.Reflection.Assembly.GetExecutingAssembly().GetName().CodeBase;
-            return (Path.GetDirectoryName(dppath));
+            return (Path.GetDirectoryName(new Uri(dppath).LocalPath));
         }
         static short slotIndex = 0;
         static short jumper = 0;

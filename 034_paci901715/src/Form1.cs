@@ -209,19 +209,18 @@ namespace pac_i9017_15
                 // with 15 channels, and anything else gives 30. A value outside 0..1 makes
                 // SelectedIndex throw ArgumentOutOfRangeException.
                 pac8017HW.SingleEndJumper(slotIndex, ref jumper);
-                cboInputType.SelectedIndex = jumper;
                 if (jumper==0)
                     maxCh = 15;
                 else
                     maxCh = 30;
+                hasIO = true;
+                cboInputType.SelectedIndex = jumper;
 
                 // selectGain is the cboRange index and goes straight to ReadAI as the gain code.
                 // It runs from 0 for +/-10 V up to 4 for +/-20 mA.
                 cboRange.SelectedIndex = selectGain;
                 format = 0;
                 frdo.Checked = true;
-
-                hasIO = true;
             }
             else
             {
@@ -311,8 +310,8 @@ namespace pac_i9017_15
 
         private void cboRange_SelectedIndexChanged(object sender, System.EventArgs e)
         {
-            // Selection changes take effect only when actived is set; otherwise they are ignored.
-            if (actived)
+            // Selection changes take effect only when runFlag is set; otherwise they are ignored.
+            if (runFlag)
             {
                 selectGain = (Int16)cboRange.SelectedIndex;
                 UpdateFlag();
@@ -321,7 +320,7 @@ namespace pac_i9017_15
 
         private void cboInputType_SelectedIndexChanged(object sender, System.EventArgs e)
         {
-            if (actived)
+            if (runFlag)
             {
                 jumper = (Int16)cboInputType.SelectedIndex;
                 UpdateFlag();
@@ -353,7 +352,7 @@ namespace pac_i9017_15
 
         private void frdo_CheckedChanged(object sender, System.EventArgs e)
         {
-            if (actived)
+            if (runFlag)
             {
                 // frdo and irdo share panel1, so frdo unchecked means hex, format 1.
                 if (frdo.Checked)
