@@ -14,6 +14,8 @@ namespace PACNET
         NoError = 0,
         SlotOutOfRange = 0x10001,
         ModuleNotFound = 0x10002,
+        RegistryKeyNotFound = 0x50001,
+        InvalidRegistryRoot = 0x50002,
     }
 
     public static class ErrHandling
