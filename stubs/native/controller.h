@@ -7,19 +7,24 @@
 #include <stdlib.h>
 #include <string.h>
 
-/* Slots 0 to 7 hold a module, except those listed in PAC_EMPTY_SLOTS (comma-separated). */
-static inline int has_module(int slot)
+/* 1 where the slot is listed in the environment variable (comma-separated slots), else 0. */
+static inline int slot_listed(const char *variable, int slot)
 {
-    const char *e = getenv("PAC_EMPTY_SLOTS");
+    const char *e = getenv(variable);
     char *end;
-    if (slot < 0 || slot > 7) return 0;
     while (e && *e) {
         long s = strtol(e, &end, 10);
-        if (end != e && s == slot) return 0;
+        if (end != e && s == slot) return 1;
         e = strchr(end, ',');
         if (e) e++;
     }
-    return 1;
+    return 0;
+}
+
+/* Slots 0 to 7 hold a module, except those listed in PAC_EMPTY_SLOTS (comma-separated). */
+static inline int has_module(int slot)
+{
+    return slot >= 0 && slot <= 7 && !slot_listed("PAC_EMPTY_SLOTS", slot);
 }
 
 /* Volts at analog input channel ch: the ch-th value of PAC_AI, 0 where there is none. */

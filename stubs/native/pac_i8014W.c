@@ -127,14 +127,7 @@ short pac_i8014W_Init(short slot)
 /* 1 where the slot is listed in PAC_SINGLE_ENDED, else 0 (differential). */
 short pac_i8014W_SingleEndJumper(short slot)
 {
-    const char *e = getenv("PAC_SINGLE_ENDED");
-    char *end;
-    while (e && *e) {
-        if (strtol(e, &end, 10) == slot && end != e) return 1;
-        e = strchr(end, ',');
-        if (e) e++;
-    }
-    return 0;
+    return (short)slot_listed("PAC_SINGLE_ENDED", slot);
 }
 
 /* Keeps the scan list and settings; the rate becomes a whole number of pacer clock ticks, and

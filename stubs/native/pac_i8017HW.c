@@ -26,15 +26,7 @@ static struct { int set; uint16_t gain[RANGES], saved_gain[RANGES]; int16_t offs
    (16 channels), the others differential (8 channels). */
 static int single_ended(int slot)
 {
-    const char *e = getenv("PAC_SINGLE_ENDED");
-    char *end;
-    while (e && *e) {
-        long s = strtol(e, &end, 10);
-        if (end != e && s == slot) return 1;
-        e = strchr(end, ',');
-        if (e) e++;
-    }
-    return 0;
+    return slot_listed("PAC_SINGLE_ENDED", slot);
 }
 
 static void recover(int slot)
