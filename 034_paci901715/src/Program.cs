@@ -8,7 +8,11 @@ namespace pac_i9017_15
         [MTAThread]
         static void Main()
         {
-            Application.Run(new Form1());
+            Form1 form = new Form1();
+            // A close that arrives inside the monitor's DoEvents loop leaves Application.Run
+            // waiting under Mono: the process ends once the form has closed.
+            form.Closed += delegate { Environment.Exit(0); };
+            Application.Run(form);
         }
     }
 }
