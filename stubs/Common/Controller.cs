@@ -3,6 +3,7 @@
 // Compiled into each managed stand-in; stubs/native/controller.h is its twin for the C ones.
 using System;
 using System.Globalization;
+using System.IO;
 
 internal static class Controller
 {
@@ -15,10 +16,13 @@ internal static class Controller
         return true;
     }
 
-    // Volts at analog input channel ch: the ch-th value of PAC_AI, 0 where there is none.
+    // Volts at analog input channel ch: the ch-th value in the file that PAC_AI_FILE names, read
+    // afresh at each call, else of PAC_AI; 0 where there is none.
     public static double AnalogInput(int ch)
     {
-        string[] volts = (Environment.GetEnvironmentVariable("PAC_AI") ?? "").Split(',');
+        string file = Environment.GetEnvironmentVariable("PAC_AI_FILE");
+        string text = File.Exists(file) ? File.ReadAllText(file) : Environment.GetEnvironmentVariable("PAC_AI");
+        string[] volts = (text ?? "").Split(',');
         double v;
         if (ch < 0 || ch >= volts.Length ||
             !double.TryParse(volts[ch].Trim(), NumberStyles.Float, CultureInfo.InvariantCulture, out v)) return 0;

@@ -27,11 +27,20 @@ static inline int has_module(int slot)
     return slot >= 0 && slot <= 7 && !slot_listed("PAC_EMPTY_SLOTS", slot);
 }
 
-/* Volts at analog input channel ch: the ch-th value of PAC_AI, 0 where there is none. */
+/* Volts at analog input channel ch: the ch-th value in the file that PAC_AI_FILE names, read
+   afresh at each call, else of PAC_AI; 0 where there is none. */
 static inline double analog_input(int ch)
 {
+    const char *name = getenv("PAC_AI_FILE");
     const char *e = getenv("PAC_AI");
+    FILE *f = name ? fopen(name, "r") : NULL;
+    char text[4096];
     int i;
+    if (f) {
+        text[fread(text, 1, sizeof text - 1, f)] = 0;
+        fclose(f);
+        e = text;
+    }
     if (!e || ch < 0) return 0;
     for (i = 0; i < ch && e; i++) {
         e = strchr(e, ',');

@@ -1,5 +1,6 @@
 // The 8014W utility (033's start with 030's calibration screen) on a simulated controller.
 using System;
+using System.IO;
 using System.Windows.Forms;
 using pac_i8014W_Calibration;
 using Xunit;
@@ -8,10 +9,13 @@ using static FormDriver;
 public class CalibrationTests : IDisposable
 {
     readonly pac_i8014calibration form;
+    // The field's analog inputs, changed as the user applies each voltage.
+    readonly string inputs = Path.GetTempFileName();
 
     public CalibrationTests()
     {
         Environment.SetEnvironmentVariable("PAC_EMPTY_SLOTS", "5");
+        Environment.SetEnvironmentVariable("PAC_AI_FILE", inputs);
         Environment.SetEnvironmentVariable("PAC_SINGLE_ENDED", "2");
         form = Open(new pac_i8014calibration());
     }
@@ -19,6 +23,7 @@ public class CalibrationTests : IDisposable
     public void Dispose()
     {
         form.Dispose();
+        File.Delete(inputs);
     }
 
     string Text(string name)
@@ -40,14 +45,14 @@ public class CalibrationTests : IDisposable
         return Click(Find<Button>(form, button));
     }
 
-    // Sets the two calibration points with the volts typed and those the input gets (PAC_AI).
+    // Sets the two calibration points with the volts typed and those the input gets (PAC_AI_FILE).
     void SetPoints(string typed1, string input1, string typed2, string input2)
     {
         Find<TextBox>(form, "txtVoltage1").Text = typed1;
-        Environment.SetEnvironmentVariable("PAC_AI", input1);
+        File.WriteAllText(inputs, input1);
         ClickOn(1, "btnCal1");
         Find<TextBox>(form, "txtVoltage2").Text = typed2;
-        Environment.SetEnvironmentVariable("PAC_AI", input2);
+        File.WriteAllText(inputs, input2);
         ClickOn(2, "btnCal2");
     }
 
@@ -86,7 +91,7 @@ public class CalibrationTests : IDisposable
         SetPoints("9.0", "9.05", "-9.0", "-8.95");
         ClickOn(3, "btnSaveCali");
         Assert.Equal(new[] { Text("lbNewGain"), Text("lbNewOffset") }, new[] { Text("lbGain"), Text("lbOffset") });
-        Environment.SetEnvironmentVariable("PAC_AI", "9.05");
+        File.WriteAllText(inputs, "9.05");
         ClickOn(1, "btnCal1");
         Assert.Equal(9f, float.Parse(Text("tbFloatAI1")), 3);
         ClickOn(3, "btnRecover");
