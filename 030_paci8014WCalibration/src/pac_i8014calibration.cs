@@ -120,14 +120,16 @@ namespace pac_i8014W_Calibration
             Int16 bValue = 0;
             Single fValueAI = 0;
 
-            // Convert.ToSingle throws on text that is not a number.
-            fValue = Convert.ToSingle(txtVoltage1.Text);
+            if (!Single.TryParse(txtVoltage1.Text, out fValue))
+            {
+                MessageBox.Show("The first voltage is not a number: " + txtVoltage1.Text);
+                return;
+            }
             switch (gain)
             {
                 case 0:
                     // Scales the entered voltage to a full-scale code of 32768: 9.0 V at ±10 V
-                    // gives 29491.2. Range index 4 (±20 mA) has no case, so y1 keeps its previous
-                    // value.
+                    // gives 29491.2. On range index 4 (±20 mA) the value is in milliamps.
                     y1 = ((fValue / 10) * 32768);
                     break;
                 case 1:
@@ -138,6 +140,9 @@ namespace pac_i8014W_Calibration
                     break;
                 case 3:
                     y1 = (Single)((fValue / 1.25) * 32768);
+                    break;
+                case 4:
+                    y1 = ((fValue / 20) * 32768);
                     break;
             }
 
@@ -182,7 +187,11 @@ namespace pac_i8014W_Calibration
             Int16 bValue = 0;
             Single fValueAI = 0;
 
-            fValue = Convert.ToSingle(txtVoltage2.Text);
+            if (!Single.TryParse(txtVoltage2.Text, out fValue))
+            {
+                MessageBox.Show("The second voltage is not a number: " + txtVoltage2.Text);
+                return;
+            }
             switch (gain)
             {
                 case 0:
@@ -196,6 +205,9 @@ namespace pac_i8014W_Calibration
                     break;
                 case 3:
                     y2 = (Single)((fValue / 1.25) * 32768);
+                    break;
+                case 4:
+                    y2 = ((fValue / 20) * 32768);
                     break;
             }
 
@@ -231,16 +243,21 @@ namespace pac_i8014W_Calibration
             // Two-point line fit from raw reading x to ideal code y; x2 must differ from x1 or the
             // slope is not finite. Example: 9 V and -9 V at ±10 V give y = ±29491.2; readings of
             // ±29000 give a slope of about 1.01694.
+            if (x2 == x1)
+            {
+                MessageBox.Show("Point 2 reads the same as point 1: " + x2.ToString());
+                return;
+            }
             fSlope = (y2 - y1) / (x2 - x1);            
-            // Adding 0.5 rounds when the cast to Int16 truncates. In the example the shift is 0.5,
-            // which becomes offset 0.
+            // Adding 0.5 and taking the floor rounds to the nearest, also below zero. In the
+            // example the shift is 0.5, which becomes offset 0.
             fShift = (Single)(y2 - fSlope * x2 + 0.5);
             // The stored gain is the slope in units of 1/32768, so 32768 means unity. The example
             // slope becomes about 33324.
             fSlope = fSlope * 32768;
 
             saveGain = (UInt16)fSlope;
-            saveOffset = (Int16)fShift;
+            saveOffset = (Int16)Math.Floor(fShift);
             lbNewGain.Text = saveGain.ToString();
             lbNewOffset.Text = saveOffset.ToString();
 

@@ -2,6 +2,7 @@ using System;
 using System.IO;
 using System.Net;
 using System.Net.Sockets;
+using System.Threading;
 using System.Windows.Forms;
 using Xunit;
 using static FormDriver;
@@ -62,11 +63,15 @@ public class PwmTests : IDisposable
         OpenWithModule();
         Read(8);
         CheckBox start = Find<CheckBox>(form, "PWMStart");
+        int titleThread = 0;
+        form.TextChanged += delegate { titleThread = Thread.CurrentThread.ManagedThreadId; };
         start.Checked = true;
         Assert.True(Until(() => form.Text == "2002", 2000));
         start.Checked = false;
-        string tick = "B BA 46 70 7D|B BE 46 70 7D|W BA F0|W BA 01|W BE F0|W BE 04";
-        Assert.Equal(tick + "|" + tick, Read(12));
+        Assert.Equal(Thread.CurrentThread.ManagedThreadId, titleThread);
+        // The 12-bit duty goes high byte first: 2000 (0x7D0) as 7D 00, then 2002 as 7D 20.
+        string outputs = "W BA F0|W BA 01|W BE F0|W BE 04";
+        Assert.Equal("B BA 46 7D 00|B BE 46 7D 00|" + outputs + "|B BA 46 7D 20|B BE 46 7D 20|" + outputs, Read(12));
         Pump(700);
         Assert.Equal("2002", form.Text);
         Assert.False(connection.GetStream().DataAvailable);

@@ -81,7 +81,7 @@ public class CalibrationTests : IDisposable
         Choose(3, 0);
         SetPoints("9.0", "9.05", "-9.0", "-8.95");
         Assert.Equal(9.05f, float.Parse(Text("tbFloatAI1")), 3);
-        Assert.Equal(new[] { "33029", "-177" }, new[] { Text("lbNewGain"), Text("lbNewOffset") });
+        Assert.Equal(new[] { "33029", "-178" }, new[] { Text("lbNewGain"), Text("lbNewOffset") });
     }
 
     [Fact]
@@ -99,11 +99,21 @@ public class CalibrationTests : IDisposable
     }
 
     [Fact]
-    public void AVoltageThatIsNotANumberThrowsInConvert()
+    public void TheMilliampRangeScalesItsPointsToTwentyMilliamps()
+    {
+        Choose(3, 4);
+        SetPoints("18.0", "18.1", "-18.0", "-17.9");
+        Assert.Equal(new[] { "32980", "-152" }, new[] { Text("lbNewGain"), Text("lbNewOffset") });
+    }
+
+    [Fact]
+    public void AVoltageThatIsNotANumberIsReportedAndNothingIsRead()
     {
         Choose(1, 0);
-        Find<TabControl>(form, "Information").SelectedIndex = 1;
         Find<TextBox>(form, "txtVoltage1").Text = "nine";
-        Assert.Throws<FormatException>(() => Find<Button>(form, "btnCal1").PerformClick());
+        Assert.Equal("The first voltage is not a number: nine", ClickOn(1, "btnCal1"));
+        Find<TextBox>(form, "txtVoltage2").Text = "";
+        Assert.Equal("The second voltage is not a number: ", ClickOn(2, "btnCal2"));
+        Assert.Equal(new[] { "", "" }, new[] { Text("tbFloatAI1"), Text("tbFloatAI2") });
     }
 }

@@ -26,7 +26,7 @@ namespace _97k_pwm
         IIC I2C = new IIC();
 
         //Syntactic sugar for changing PWM values.  
-        private int PWM { set { Text = value.ToString(); } }
+        private int PWM { set { BeginInvoke(new EventHandler(delegate { Text = value.ToString(); })); } }
 
         // speed adjustment interval.  Will be converted to milliseconds 
         private double interval = 0.5;
@@ -153,7 +153,7 @@ namespace _97k_pwm
 
             if (increasing && maximum_speed < 4095)
             {
-                maximum_speed = (ushort)(maximum_speed + step);
+                maximum_speed = (ushort)Math.Min(maximum_speed + step, 4095);
                 if (4095 <= maximum_speed)
                     increasing = !increasing;
             }
@@ -179,14 +179,14 @@ namespace _97k_pwm
             const int PWM_DUTY_CYCLE_L_DATE = 1;
 
 
-            buffer_1[PWM_C1_DATA] = (byte)((pulsewidth_cycle >> 4) & 0xF0);
-            buffer_1[PWM_DUTY_CYCLE_L_DATE] = (byte)((pulsewidth_cycle >> 4) & 0xFF);
+            buffer_1[PWM_C1_DATA] = (byte)((pulsewidth_cycle >> 4) & 0xFF);
+            buffer_1[PWM_DUTY_CYCLE_L_DATE] = (byte)((pulsewidth_cycle << 4) & 0xF0);
 
             I2C.WriteFromBuffer(PWM1_SLAVE_ADDRESS, PWM_DUTY_CYCLE_H, 2, buffer_1);
 
 
-            buffer_3[PWM_C1_DATA] = (byte)((pulsewidth_cycle >> 4) & 0xF0);
-            buffer_3[PWM_DUTY_CYCLE_L_DATE] = (byte)((pulsewidth_cycle >> 4) & 0xFF);
+            buffer_3[PWM_C1_DATA] = (byte)((pulsewidth_cycle >> 4) & 0xFF);
+            buffer_3[PWM_DUTY_CYCLE_L_DATE] = (byte)((pulsewidth_cycle << 4) & 0xF0);
 
             I2C.WriteFromBuffer(PWM3_SLAVE_ADDRESS, PWM_DUTY_CYCLE_H, 2, buffer_3);
 
@@ -197,7 +197,7 @@ namespace _97k_pwm
             I2C.Write(PWM3_SLAVE_ADDRESS, PWM_OUTPUT_CONTROL_ADDRESS);
             I2C.Write(PWM3_SLAVE_ADDRESS, (byte)pwm3_Switch);
 
-            // Shows the value in the window title.
+            // Shows the value in the window title, set on the form's own thread.
             PWM = maximum_speed; // For display speed.
         }
         private void stop_pwm()
