@@ -85,8 +85,12 @@ namespace _9028_Testing
             short gain = (short)cboDAGain0.SelectedIndex;
             Single ao = 0;
             
-            // Text that is not a number makes Convert.ToSingle throw.
-            ao = Convert.ToSingle(ReadList[ch].Text);
+            // Text that is not a number is reported, and nothing is written.
+            if (!Single.TryParse(ReadList[ch].Text, out ao))
+            {
+                MessageBox.Show("Output Value is not a number");
+                return;
+            }
             pac8028U.WriteAO(slotIndex, ch, gain, ao);
         }
 

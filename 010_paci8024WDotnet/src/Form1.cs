@@ -85,9 +85,16 @@ namespace pac_i8024W_Dotnet
             // SelectedIndex is -1 when nothing is picked, and that -1 goes to the library as the
             // slot.
             Int16 slot = (Int16)cboSlotIndex.SelectedIndex;
+            float value;
+            Int32 code;
 
-            // Convert throws FormatException on empty or non-numeric text and nothing catches it;
-            // an unselected type matches no case, so the button does nothing.
+            // Text that the type's conversion below cannot take is reported, and nothing is
+            // written; an unselected type matches no case, so the button does nothing.
+            if (cboRange.SelectedIndex < 2 ? !Single.TryParse(txtAO.Text, out value) : !Int32.TryParse(txtAO.Text, out code))
+            {
+                sBar.Text = "Output Data is not a number";
+                return;
+            }
             switch (cboRange.SelectedIndex)//User Define Value according to A/O Range
             {
                 case 0:

@@ -923,6 +923,7 @@ namespace pac_i8172AI
             AIdata = new short[16];
 
             int offline;
+            int start = Environment.TickCount;
 
             // Only a return of 1 counts as Online; any other value is shown as Offline. This
             // status check does not stop the read loop that follows.
@@ -972,9 +973,9 @@ namespace pac_i8172AI
             }
 
             // Polls until every channel below chCount has reported at least once. Each successful
-            // read stores the sample under the channel index the driver returns in setCh. The loop
-            // has no retry limit, so it never ends while any channel stays silent, for example
-            // when the group is offline.
+            // read stores the sample under the channel index the driver returns in setCh. After a
+            // second without that (group offline, reads failing, a channel silent) the loop gives
+            // up and the boxes keep their old values.
             do
             {
                 val = pac8172WNet.pac8172W.ReadAIHex(slotIndex, port, group, bitMode, ref setCh, ref k);
@@ -997,7 +998,8 @@ namespace pac_i8172AI
                     }
                 }
             }
-            while (nvFlag != 1);
+            while (nvFlag != 1 && Environment.TickCount - start < 1000);
+            if (nvFlag != 1) return;
 
 
 

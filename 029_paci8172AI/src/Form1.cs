@@ -86,6 +86,7 @@ namespace pac_i8172AI
 
             short ioNum = 0;
             int onLine;
+            int start = Environment.TickCount;
 
             TextBox[] txtAI = new TextBox[16]
                 { txtAI0, txtAI1, txtAI2, txtAI3, txtAI4, txtAI5, txtAI6, txtAI7,
@@ -131,8 +132,9 @@ namespace pac_i8172AI
             }
 
             // Polls ReadAIHex until every channel below maxCh has reported at least once, then
-            // converts and shows them all together. It only returns once that has happened.
-            while (true)
+            // converts and shows them all together. After a second without that (group offline,
+            // reads failing, a channel silent) it gives up and the boxes keep their old values.
+            while (Environment.TickCount - start < 1000)
             {
                 stat = pac8172W.ReadAIHex(slotIndex, port, group, bitMode, ref ioNum, ref inHex0);
 
@@ -313,6 +315,7 @@ namespace pac_i8172AI
                 for (i =0;i<2;i++)
                     cboPort.Items.Add("Port " + i.ToString());
             }
+            cboPort.SelectedIndex = 0;
         }
     }    
 }

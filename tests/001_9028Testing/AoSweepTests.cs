@@ -67,6 +67,18 @@ namespace Tests
         }
 
         [Fact]
+        public void WriteAoOfTextThatIsNoNumberIsReportedAndNotWritten()
+        {
+            Combo("cboSlot").SelectedIndex = 1;
+            foreach (string text in new[] { "", "five" })
+            {
+                Find<TextBox>(form, "txtDA3").Text = text;
+                Assert.Equal("Output Value is not a number", Click(Find<Button>(form, "btnDA3")));
+                Assert.Empty(outputs.Take());
+            }
+        }
+
+        [Fact]
         public void StartSweepsEveryThreeSecondsWrappingInTheRangeAndStopEndsIt()
         {
             Combo("cboSlot").SelectedIndex = 1;

@@ -73,6 +73,22 @@ namespace Tests
             Assert.Empty(outputs.Take());
         }
 
+        [Theory]
+        [InlineData(0, "")]
+        [InlineData(1, "ten")]
+        [InlineData(2, "1.5")]
+        [InlineData(3, "")]
+        public void ValueThatIsNoNumberOfItsTypeIsReportedAndNotWritten(int type, string value)
+        {
+            Combo("cboSlotIndex").SelectedIndex = 3;
+            Combo("cboRange").SelectedIndex = type;
+            Combo("cboChIndex").SelectedIndex = 0;
+            Find<TextBox>(form, "txtAO").Text = value;
+            Click(Find<Button>(form, "btnAO"));
+            Assert.Equal("Output Data is not a number", Find<StatusBar>(form, "sBar").Text);
+            Assert.Empty(outputs.Take());
+        }
+
         [Fact]
         public void ExitClosesTheForm()
         {

@@ -72,6 +72,16 @@ public class AOTests : IDisposable
     }
 
     [Fact]
+    public void TextThatIsNoNumberIsReportedAndNotWritten()
+    {
+        foreach (string text in new[] { "", "five" })
+        {
+            Assert.Equal("", Write(2, 3, text));
+            Assert.Equal("CH:2 output value is not a number", string.Join("\n", Messages));
+        }
+    }
+
+    [Fact]
     public void ExitClosesTheForm()
     {
         Click(Find<Button>(form, "btnExit"));

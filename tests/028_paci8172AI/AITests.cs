@@ -1,5 +1,7 @@
 using System;
+using System.Diagnostics;
 using System.Linq;
+using System.Threading;
 using System.Windows.Forms;
 using Xunit;
 using static FormDriver;
@@ -85,6 +87,21 @@ public partial class AITests : IDisposable
         Pump(100);
         Assert.Equal("I-8172W is not at slot 6", string.Join("\n", Messages));
         Volts(1.5, Read("btnAICh")[0]);
+    }
+
+    [Fact]
+    public void ReadAIHexOnAnEmptySlotShowsOfflineAndReturns()
+    {
+        Environment.SetEnvironmentVariable("PAC_EMPTY_SLOTS", "0");
+        // The module answers again after 5 s, so a read that waits for it fails here, not hangs.
+        using (new System.Threading.Timer(delegate { Environment.SetEnvironmentVariable("PAC_EMPTY_SLOTS", "6"); }, null, 5000, Timeout.Infinite))
+        {
+            Stopwatch watch = Stopwatch.StartNew();
+            string[] shown = Read("btnAIHex");
+            Assert.InRange(watch.ElapsedMilliseconds, 0, 3000);
+            Assert.Equal("Offline", Find<Label>(form, "lbGroupStatus").Text);
+            Assert.All(shown, text => Assert.Equal("", text));
+        }
     }
 
     [Fact]

@@ -378,6 +378,7 @@ namespace pac_i8172AO
             ComboBox[] cboType = new ComboBox[4];
             short ch;
             short type;
+            float ao;
             txtAO[0] = txtAO0;
             txtAO[1] = txtAO1;
             txtAO[2] = txtAO2;
@@ -392,9 +393,14 @@ namespace pac_i8172AO
             // Type codes start at 48 (0x30), so the order of cboType items must match their
             // "[0x3n]" codes; for example, index 3 gives 51 (0x33), the -10V ~ +10V range.
             type =(short)(cboType[ch].SelectedIndex + 48);
-            // Convert.ToSingle uses the current culture and throws on empty or non-numeric text,
-            // so nothing is written in that case.
-            pac8172WNet.pac8172W.WriteAOFloat(slotIndex, port, group, bitMode, ch, type, Convert.ToSingle(txtAO[ch].Text), 0);
+            // The text is read in the current culture; empty or non-numeric text is reported, and
+            // nothing is written in that case.
+            if (!Single.TryParse(txtAO[ch].Text, out ao))
+            {
+                MessageBox.Show("CH:" + ch.ToString() + " output value is not a number");
+                return;
+            }
+            pac8172WNet.pac8172W.WriteAOFloat(slotIndex, port, group, bitMode, ch, type, ao, 0);
         }
 
 
@@ -455,8 +461,8 @@ namespace pac_i8172AO
 
         private void cboModule_SelectedIndexChanged(System.Object sender, System.EventArgs e)
         {
-           // Clearing the items drops the port selection. I-8174W (index 2) lists four ports, and
-           // the other modules list two.
+           // Clearing the items drops the port selection, so port 0 is chosen again below. I-8174W
+           // (index 2) lists four ports, and the other modules list two.
            cboPort.Items.Clear();
            int i;
            if(cboModule.SelectedIndex == 2)
@@ -473,6 +479,7 @@ namespace pac_i8172AO
                    cboPort.Items.Add("Port " + i.ToString());
                }
            }
+           cboPort.SelectedIndex = 0;
         }
   
 
