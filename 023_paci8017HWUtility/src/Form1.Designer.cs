@@ -1570,6 +1570,11 @@ namespace pac_i8017HW_Utility
             Label[] lboffset = new Label[5] { lbOffset0,lbOffset1,lbOffset2,lbOffset3,lbOffset4};
             UInt16 gain = 0;
             Int16 offset = 0;
+            if (pac8017HW.Init((Int16)cboSlot.SelectedIndex) != 0)
+            {
+              System.Windows.Forms.MessageBox.Show("I-801HW is not at slot "+cboSlot.SelectedIndex.ToString());
+              return;
+            }
             slotIndex = (Int16)cboSlot.SelectedIndex;
             gcl = pac8017HW.LibVersion();
             lbVer.Text = gcl.ToString("X");
@@ -1581,6 +1586,7 @@ namespace pac_i8017HW_Utility
             offset = 0;
             pac8017HW.SingleEndJumper((int)slotIndex, ref jumper);
             lbJumper.Text = SingleEndedStr[jumper];
+            maxCh = (short)(jumper == 0 ? 8 : 16);
             for (i = 0; i < 5; i++)
             {
             gain = 0;
@@ -1604,6 +1610,11 @@ namespace pac_i8017HW_Utility
             TextBox[] txtDeltaArr = new TextBox[16] {txtDelta0, txtDelta1, txtDelta2, txtDelta3, txtDelta4, txtDelta5, txtDelta6, txtDelta7,
             txtDelta8, txtDelta9, txtDelta10, txtDelta11, txtDelta12, txtDelta13, txtDelta14, txtDelta15};
 
+            if (hArr == null && fArr == null)
+            {
+                System.Windows.Forms.MessageBox.Show("No AI data: press Start first");
+                return;
+            }
             string filePath = GetAppPath() + "\\SampleData.csv";
             string writeText = string.Empty;
             string nowTimeString = string.Format("{0:00}_{1:00}_{2:00}_{3:00}_{4:00}",
@@ -1712,8 +1723,14 @@ namespace pac_i8017HW_Utility
 
 
             Int16 gain;
+            UInt32 count;
+            if (!UInt32.TryParse(txtCnt.Text, out count) || count < maxCh || cboFormat.SelectedIndex < 0 || cboType0.SelectedIndex < 0)
+            {
+                System.Windows.Forms.MessageBox.Show("Choose the range and the format, and a count of at least " + maxCh.ToString());
+                return;
+            }
             txtTime.Text = "0";
-            cnt = System.Convert.ToUInt32(txtCnt.Text);
+            cnt = count;
             fmt = cboFormat.SelectedIndex;
             gain = (Int16)cboType0.SelectedIndex;
             if (fmt == 0)

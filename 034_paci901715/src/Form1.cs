@@ -297,14 +297,14 @@ namespace pac_i9017_15
                             minTxt[ch].Text = minH[ch].ToString("X4");
                         }
                     }  // END_Of_ForLoop
-
-                    // 2 ms pause after each full sweep of maxCh channels.
-                    System.Threading.Thread.Sleep(2);
-
-                    // Pumps the message queue so selection changes and Closing can run while the
-                    // loop holds the UI thread. Without it runFlag could never be cleared.
-                    Application.DoEvents();
                 }
+
+                // 2 ms pause after each full sweep of maxCh channels.
+                System.Threading.Thread.Sleep(2);
+
+                // Pumps the message queue so selection changes and Closing can run while the
+                // loop holds the UI thread. Without it runFlag could never be cleared.
+                Application.DoEvents();
             }
         }
 
@@ -340,10 +340,11 @@ namespace pac_i9017_15
 			for (int i=0; i<nAI; i++)
 			{
 				// Seeds lie beyond any expected reading, so the first sample replaces both. For
-				// example, a first reading of 1.25 becomes both max and min. Only the float pair
-				// is reseeded; maxH and minH keep their values.
+				// example, a first reading of 1.25 becomes both max and min.
 				maxF[i] = -32768.0f;
 				minF[i] = 32767.0f;
+				maxH[i] = -32768;
+				minH[i] = 32767;
 			}
 
             runFlag = true;

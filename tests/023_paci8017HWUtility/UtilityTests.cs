@@ -62,6 +62,14 @@ public class UtilityTests : IDisposable
     }
 
     [Fact]
+    public void RefreshOfASlotWithoutModuleShowsTheMessage()
+    {
+        Get<ComboBox>("cboSlot").SelectedIndex = 3;
+        Assert.Equal("I-801HW is not at slot 3", FormDriver.Click(Get<Button>("btnRefresh")));
+        Assert.Equal("", Texts("lbFirm1"));
+    }
+
+    [Fact]
     public void SaveInfoWritesTheTextFileBesideTheProgram()
     {
         Get<ComboBox>("cboSlot").SelectedIndex = 1;
@@ -94,5 +102,13 @@ public class UtilityTests : IDisposable
         Assert.Equal("AI List,CH:0,CH:1,CH:2,CH:3,CH:4,CH:5,CH:6,CH:7", lines[10]);
         Assert.Equal("8,1000,E000,0000,0000,0000,0000,0000,6000", lines[12]);
         Assert.Equal(13, lines.Length);
+    }
+
+    [Fact]
+    public void SaveAIBeforeStartSaysSoAndWritesNothing()
+    {
+        Get<TabControl>("tabControl1").SelectedIndex = 1;
+        Assert.Equal("No AI data: press Start first", FormDriver.Click(Get<Button>("btnSaveAI")));
+        Assert.Empty(Directory.GetFiles(folder, "SampleData_*.csv"));
     }
 }

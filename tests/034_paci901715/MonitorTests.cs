@@ -62,7 +62,32 @@ public class MonitorTests : IDisposable
         Assert.Equal("-2.5000", ai1);
         Assert.Equal("1.2500 -1.2500", range);
         Assert.Equal("7FFF 2000", hex);
-        Assert.Equal("7FFF 0000", max);
+        Assert.Equal("7FFF 7FFF", max);
+    }
+
+    [Fact]
+    public void HexMaxAndMinStartFromTheReadings()
+    {
+        string hex = null;
+        Run(
+            () => Get<ComboBox>("cboSlotIndex").SelectedIndex = 0,
+            () => Get<ComboBox>("cboRange").SelectedIndex = 0,
+            () => Get<RadioButton>("irdo").Checked = true,
+            () => hex = Text("txtMax00") + " " + Text("txtMin00") + " " + Text("txtMax01") + " " + Text("txtMin01"));
+        Assert.Equal("1000 1000 E000 E000", hex);
+    }
+
+    [Fact]
+    public void RangeChosenBeforeTheSlotLeavesTheWindowAnswering()
+    {
+        string ai0 = null;
+        // Were the monitor to hold the UI thread without pumping, this ends its loop after 5 s.
+        using (new System.Threading.Timer(delegate { typeof(pac_i9017_15.Form1).GetField("runFlag", BindingFlags.NonPublic | BindingFlags.Instance).SetValue(form, false); }, null, 5000, -1))
+            Run(
+                () => Get<ComboBox>("cboRange").SelectedIndex = 1,
+                () => Get<ComboBox>("cboSlotIndex").SelectedIndex = 0,
+                () => ai0 = Text("txtAI00"));
+        Assert.Equal("1.2500", ai0);
     }
 
     [Fact]

@@ -76,6 +76,26 @@ public class ReadTimeTests : IDisposable
     }
 
     [Fact]
+    public void StartDuringARunIsIgnored()
+    {
+        Prepare(50, 5);
+        During(50, () => Click("btntimeSetEvent"));
+        Click("btntimeSetEvent");
+        int ticks = form.loop;
+        FormDriver.Pump(50);
+        Assert.Equal(ticks, form.loop);
+        Assert.Equal(50, List.Items.Count);
+    }
+
+    [Fact]
+    public void ALoopCountBeyondTheBufferDoesNotStart()
+    {
+        Prepare(2001, 2);
+        Assert.Equal("Loop should be 2000 or less", Click("btntimeSetEvent"));
+        Assert.Equal(0, List.Items.Count);
+    }
+
+    [Fact]
     public void ClearEmptiesTheListAndSaveWritesItAsCsv()
     {
         Prepare(3, 2);

@@ -68,10 +68,12 @@ namespace pac_i8017H_Dotnet
 			float volt;
 			string   valueS;
 
-			// SelectedIndex is -1 when no slot was picked, and that value is passed on to every
-			// driver call unchecked.
 			slt_id =  cboSlotIndex.SelectedIndex;
-			pac8017HWNet.pac8017HW.Init(slt_id);
+			if (slt_id < 0 || cboRange.SelectedIndex < 0 || pac8017HWNet.pac8017HW.Init(slt_id) != 0)
+			{
+				MessageBox.Show("Select the input range and a slot that holds an I-8017HW");
+				return;
+			}
 			txtLibVer.Text = string.Format("{0:X4}",pac8017HWNet.pac8017HW.LibVersion()); 
 			txtLibDate.Text = pac8017HWNet.pac8017HW.LibDate();
 			pac8017HWNet.pac8017HW.FirmwareVersion(slt_id, ref cnt); 

@@ -80,6 +80,8 @@ namespace ReadTimeTest
 
         private void btntimeSetEvent_Click(object sender, EventArgs e)
         {
+            if (runFlag)
+                return;
             if (s17W == -1)
             {
                 MessageBox.Show("Module not selec");
@@ -88,6 +90,11 @@ namespace ReadTimeTest
             if (Convert.ToInt16(txtInterval.Text) < 2)
             {
                 MessageBox.Show("Interval should more then 2ms");
+                return;
+            }
+            if (Convert.ToInt16(txtloop.Text) > buff.Length / 4)
+            {
+                MessageBox.Show("Loop should be " + (buff.Length / 4).ToString() + " or less");
                 return;
             }
             bool blResult;
@@ -159,6 +166,8 @@ namespace ReadTimeTest
 
         private void btntimeKillEvent_Click(object sender, EventArgs e)
         {
+            if (!runFlag)
+                return;
             timeKillEvent(uiTimerID);
             timeEndPeriod(1);
             runFlag = false;
