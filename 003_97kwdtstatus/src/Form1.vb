@@ -14,9 +14,14 @@ Public Class Form1
         GetTxtValue()
         Dim hComm As IntPtr
         Dim iTimeout As Integer = 0
-        ' The value is in units of 0.1 s, so the default 50 means 5 s. Non-numeric text throws
-        ' here, before the port is opened.
-        iTimeout = Convert.ToInt32(txtbWTDTimeout.Text)
+        ' The value is in units of 0.1 s, so the default 50 means 5 s. Non-numeric text is
+        ' reported here, before the port is opened.
+        Try
+            iTimeout = Convert.ToInt32(txtbWTDTimeout.Text)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Exit Sub
+        End Try
 
         hComm = UART.Open("")
         If PAC_IO.SetModuleWDTConfig(hComm, iSlot, 1, iTimeout, 0) = False Then
@@ -54,12 +59,11 @@ Public Class Form1
             errCode = ErrHandling.GetLastError()
             MessageBox.Show(CType(errCode, ErrCode).ToString & vbLf & _
                             "Error Code: 0x" & errCode.ToString("X"))
+        Else
+            txtbWTDTimeout.Text = iTimeout.ToString()
         End If
 
         UART.Close(hComm)
-        ' This runs even when the read failed, so the box is overwritten with whatever iTimeout
-        ' holds.
-        txtbWTDTimeout.Text = iTimeout.ToString()
         Timer1.Enabled = True
 
     End Sub

@@ -18,17 +18,21 @@ Public Class Form1
         Dim ch As Integer
         Dim handle As IntPtr
         Dim status As Boolean
-
-        ' Text converts implicitly to Integer, so empty or non-numeric text throws before the port
-        ' is opened.
-        slot = cmbSlot.Text
-        ch = txtDOChannel.Text
-        handle = UART.Open("")
-
         Dim wdata As UInt32
-        ' The text is parsed as base 16, so "1F" gives 31. Text beyond FFFFFFFF throws
-        ' OverflowException.
-        wdata = Convert.ToUInt32(txtDOValue.Text, 16)
+
+        ' Text converts implicitly to Integer; empty or non-numeric text is reported before the
+        ' port is opened.
+        Try
+            slot = cmbSlot.Text
+            ch = txtDOChannel.Text
+            ' The text is parsed as base 16, so "1F" gives 31. Text beyond FFFFFFFF throws
+            ' OverflowException.
+            wdata = Convert.ToUInt32(txtDOValue.Text, 16)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Exit Sub
+        End Try
+        handle = UART.Open("")
         status = PAC_IO.WriteDO(handle, slot, ch, wdata)
         If status = False Then
             Dim err As UInt32
@@ -46,8 +50,13 @@ Public Class Form1
         Dim handle As IntPtr
         Dim status As Boolean
 
-        slot = cmbSlot.Text
-        ch = txtDOChannel.Text
+        Try
+            slot = cmbSlot.Text
+            ch = txtDOChannel.Text
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Exit Sub
+        End Try
         handle = UART.Open("")
         ' Same as Write DO with the value 0.
         status = PAC_IO.WriteDO(handle, slot, ch, 0)
@@ -67,9 +76,14 @@ Public Class Form1
         Dim status As Boolean
         Dim di_value As UInt32
 
-        slot = cmbSlot.Text
-        ch_di = txtDIChannel.Text
-        ch_do = txtDOChannel.Text
+        Try
+            slot = cmbSlot.Text
+            ch_di = txtDIChannel.Text
+            ch_do = txtDOChannel.Text
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Exit Sub
+        End Try
         handle = UART.Open("")
         status = PAC_IO.ReadDIO(handle, slot, ch_di, ch_do, di_value, 0)
         If status = False Then
@@ -90,9 +104,14 @@ Public Class Form1
         Dim status As Boolean
         Dim di_value As UInt32
 
-        slot = cmbSlot.Text
-        ch_di = txtDIChannel.Text
-        ch_do = txtDOChannel.Text
+        Try
+            slot = cmbSlot.Text
+            ch_di = txtDIChannel.Text
+            ch_do = txtDOChannel.Text
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Exit Sub
+        End Try
         handle = UART.Open("")
         ' Differs from btnRead_Click only in calling ReadDIO_MF.
         status = PAC_IO.ReadDIO_MF(handle, slot, ch_di, ch_do, di_value, 0)

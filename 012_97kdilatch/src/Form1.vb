@@ -2,7 +2,7 @@ Imports PACNET
 
 Public Class Form1
     ''' <summary>
-    ''' These fields keep their values between clicks, and only LowValue is reset before a read.
+    ''' These fields are reset before each read, so a failed read shows 0, not an earlier value.
     ''' </summary>
     Dim DIValue As Integer, HightValue As Integer = 0
     Dim LowValue As Integer = 0
@@ -18,14 +18,22 @@ Public Class Form1
         'should reference the same connection until the Close
         'function is called.
         ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
-        Dim SlotInt As Integer = CInt(cmbSlot.Text)
+        Dim SlotInt, ChannelInt As Integer
         ' CInt throws on an empty or non-numeric box. Both conversions run before Open, so bad
-        ' input never leaves a connection open.
-        Dim ChannelInt As Integer = CInt(txtChannel.Text)
+        ' input is reported and never leaves a connection open.
+        Try
+            SlotInt = CInt(cmbSlot.Text)
+            ChannelInt = CInt(txtChannel.Text)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Exit Sub
+        End Try
         Dim myConnection As IntPtr = UART.Open("")
         Dim r As Boolean
         Dim ecode As UInt32
 
+        DIValue = 0
+        HightValue = 0
         LowValue = 0
 
         '---------------------------------------------------------------
@@ -83,7 +91,13 @@ Public Class Form1
         'should reference the same connection until the Close
         'function is called.
         ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
-        Dim SlotInt As Integer = CInt(cmbSlot.Text)
+        Dim SlotInt As Integer
+        Try
+            SlotInt = CInt(cmbSlot.Text)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Exit Sub
+        End Try
         ' The clear takes only the slot, so the channel box plays no part here.
         Dim myConnection As IntPtr = UART.Open("")
         Dim r As Boolean

@@ -6,19 +6,24 @@ Public Class Form1
     Private Sub btnWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWrite.Click
         Dim iSlot As Integer
         Dim iChannel As Integer
+        Dim nWriteValue As UInt32
         Dim ok As Boolean
 
-        ' take slot
-        iSlot = CInt(cmbSlot.Text)
+        Try
+            ' take slot
+            iSlot = CInt(cmbSlot.Text)
 
-        ' take channel
-        iChannel = CInt(txtDOChannel.Text)
+            ' take channel
+            iChannel = CInt(txtDOChannel.Text)
 
-        ' take value
-        Dim nWriteValue As UInt32
-        ' Parsed as hexadecimal, so "FF" gives 255, setting the low eight bits. Non-hex text or
-        ' more than eight digits throws here, before anything is written.
-        nWriteValue = Convert.ToUInt32(txtDOValue.Text, 16)
+            ' take value
+            ' Parsed as hexadecimal, so "FF" gives 255, setting the low eight bits. Non-hex text or
+            ' more than eight digits is reported here, and nothing is written.
+            nWriteValue = Convert.ToUInt32(txtDOValue.Text, 16)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Exit Sub
+        End Try
 
         ' write it
         ok = PAC_IO.WriteDO(IntPtr.Zero, iSlot, iChannel, nWriteValue)
@@ -39,11 +44,16 @@ Public Class Form1
         Dim iChannel As Integer
         Dim ok As Boolean
 
-        ' take slot
-        iSlot = CInt(cmbSlot.Text)
+        Try
+            ' take slot
+            iSlot = CInt(cmbSlot.Text)
 
-        ' take channel
-        iChannel = CInt(txtDOChannel.Text)
+            ' take channel
+            iChannel = CInt(txtDOChannel.Text)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Exit Sub
+        End Try
 
 
         ' write it
@@ -62,12 +72,17 @@ Public Class Form1
         Dim iChannelReadCnt As Integer
         Dim ok As Boolean
 
-        ' take slot
-        iSlot = CInt(cmbSlot.Text)
+        Try
+            ' take slot
+            iSlot = CInt(cmbSlot.Text)
 
-        ' take channel
-        iChannel = CInt(txtDOChannel.Text)
-        iChannelReadCnt = CInt(txtDIChannel.Text)
+            ' take channel
+            iChannel = CInt(txtDOChannel.Text)
+            iChannelReadCnt = CInt(txtDIChannel.Text)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Exit Sub
+        End Try
 
         ' read it
         ok = PAC_IO.ReadDI(IntPtr.Zero, iSlot, iChannelReadCnt, nReadValue)

@@ -15,15 +15,20 @@ Public Class Form1
         'First Native_DIO_Latch gets DI and DO value at failing edge point at the same time
         'Native_DIO_Latch gets DO latch value at rising edge with module id =1
         'Native_DIO_Latch gets DI latch value at failing edge with module id = 0
-        Dim di_ch, do_ch As Integer
+        Dim di_ch, do_ch, insert_slot As Integer
         Dim m_handle As IntPtr
 
+        ' Empty or non-numeric slot text throws InvalidCastException here, which is reported before
+        ' the port is opened. The list offers slots 0 to 7, but the box also accepts typed text.
+        Try
+            insert_slot = cmbSlot.Text
+            di_ch = txtDIChannel.Text
+            do_ch = txtDOChannel.Text
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Exit Sub
+        End Try
         m_handle = UART.Open("")
-        ' Empty or non-numeric slot text throws InvalidCastException here. The list offers slots 0
-        ' to 7, but the box also accepts typed text.
-        Dim insert_slot As Integer = cmbSlot.Text
-        di_ch = txtDIChannel.Text
-        do_ch = txtDOChannel.Text
         Dim m_return As Boolean
         'Get DI and DO value at failling edge point at the same time
         m_return = PAC_IO.ReadDIO(m_handle, insert_slot, di_ch, do_ch, DIValue, DOValue)
@@ -65,7 +70,13 @@ Public Class Form1
     End Sub
 
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
-        Dim insert_slot As Integer = cmbSlot.Text
+        Dim insert_slot As Integer
+        Try
+            insert_slot = cmbSlot.Text
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Exit Sub
+        End Try
         Dim m_handle As IntPtr
         m_handle = UART.Open("")
         Dim m_return As Boolean
@@ -88,18 +99,24 @@ Public Class Form1
 
     Private Sub btnWriteDo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWriteDo.Click
         'get insert slot and channel number
-        Dim insert_slot As Integer = cmbSlot.Text
-        Dim do_channel As Integer = txtDOChannel.Text
+        Dim insert_slot, do_channel As Integer
+        Dim DOWriteValue As UInt32
+        Try
+            insert_slot = cmbSlot.Text
+            do_channel = txtDOChannel.Text
+            ' The text is read as hex with an optional 0x prefix, so "1A" and "0x1A" both give 26. A
+            ' value above FFFFFFFF throws OverflowException.
+            DOWriteValue = Convert.ToUInt32(txtDOWriteValue.Text, 16)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Exit Sub
+        End Try
 
         'open a handle port
         Dim m_handle As IntPtr
         m_handle = UART.Open("")
 
         'write data to the card
-        Dim DOWriteValue As UInt32
-        ' The text is read as hex with an optional 0x prefix, so "1A" and "0x1A" both give 26. A
-        ' value above FFFFFFFF throws OverflowException.
-        DOWriteValue = Convert.ToUInt32(txtDOWriteValue.Text, 16)
         Dim m_return As Boolean
         m_return = PAC_IO.WriteDO(m_handle, insert_slot, do_channel, DOWriteValue)
 

@@ -23,13 +23,18 @@ Public Class Form1
         Dim iErrCode As Integer = 0
 
         iErrCode = 0
-        h = UART.Open("")
 
         'ChannelData
-        iSlot = CInt(cmbDOSlot.Text)
-        iChannels = Convert.ToInt32(txtbDOChannels.Text)
-        ' Parsed as hex, so "ffffffff" gives 4294967295. Text that is not hex throws.
-        uValue = Convert.ToUInt32(txtbDOValue.Text, 16)
+        Try
+            iSlot = CInt(cmbDOSlot.Text)
+            iChannels = Convert.ToInt32(txtbDOChannels.Text)
+            ' Parsed as hex, so "ffffffff" gives 4294967295. Text that is not hex is reported.
+            uValue = Convert.ToUInt32(txtbDOValue.Text, 16)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Exit Sub
+        End Try
+        h = UART.Open("")
         PAC_IO.WriteDO(h, iSlot, iChannels, uValue)
 
         'close connection
@@ -41,10 +46,14 @@ Public Class Form1
         Dim iChannels As Integer
         Dim h As IntPtr
 
+        Try
+            iSlot = CInt(cmbDOSlot.Text)
+            iChannels = Convert.ToInt32(txtbDOChannels.Text)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Exit Sub
+        End Try
         h = UART.Open("")
-
-        iSlot = CInt(cmbDOSlot.Text)
-        iChannels = Convert.ToInt32(txtbDOChannels.Text)
         PAC_IO.WriteDO(h, iSlot, iChannels, &H0)
 
         UART.Close(h)
@@ -55,11 +64,16 @@ Public Class Form1
         Dim h As IntPtr
         Dim iChannels As Int32
 
-        iSlot = CInt(cmbDOSlot.Text)
+        Try
+            iSlot = CInt(cmbDOSlot.Text)
+            iChannels = Convert.ToInt32(txtbDOChannels.Text)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Exit Sub
+        End Try
         h = UART.Open("")
 
         uValue = &H0
-        iChannels = Convert.ToInt32(txtbDOChannels.Text)
         PAC_IO.ReadDO(h, iSlot, iChannels, uValue)
 
         txtbReadDo.Text = uValue.ToString("x")
@@ -77,24 +91,32 @@ Public Class Form1
         Dim iChannels As Int32
         Dim vTimeout As Int32
         Dim iErrCode As Int32 = 0
+        Dim uSafeValue As UInt32
 
-        iSlot = Convert.ToInt32(cmbDOSlot.Text)
+        Try
+            iSlot = Convert.ToInt32(cmbDOSlot.Text)
+            uSafeValue = Convert.ToUInt32(textBox_The_SafeValue.Text, 16)
+            ' Int16.Parse limits the timeout to -32768..32767 and throws on non-numeric text.
+            vTimeout = Int16.Parse(txtbWTDTimeout.Text)
+            iChannels = Convert.ToInt32(txtbDOChannels.Text)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Exit Sub
+        End Try
         h = UART.Open("")
 
         Dim uValue As UInt32 = &H0
 
         ' The safe value is always written for 32 channels, whatever the Total Channels box holds.
-        PAC_IO.WriteModuleSafeValueDO(h, iSlot, 32, Convert.ToUInt32(textBox_The_SafeValue.Text, 16))
+        PAC_IO.WriteModuleSafeValueDO(h, iSlot, 32, uSafeValue)
 
-        ' Int16.Parse limits the timeout to -32768..32767 and throws on non-numeric text.
-        vTimeout = Int16.Parse(txtbWTDTimeout.Text)
         ' A third argument of 1 enables the WDT. button_Disable_WDT passes 0 with the same
         ' timeout.
         PAC_IO.SetModuleWDTConfig(h, iSlot, 1, vTimeout, 0)
 
         label_WDT_State.Text = "Enable"
 
-        PAC_IO.ReadModuleSafeValueDO(h, iSlot, Convert.ToInt32(txtbDOChannels.Text), uValue)
+        PAC_IO.ReadModuleSafeValueDO(h, iSlot, iChannels, uValue)
 
         textBox_ReadSafeValue.Text = uValue.ToString("x")
 
@@ -115,16 +137,24 @@ Public Class Form1
         iSlot = Convert.ToInt32(cmbDOSlot.Text)
         Dim h As IntPtr
         h = UART.Open("")
+        UART.Close(h)
     End Sub
     Private Sub button_ReadSafeValue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles button_ReadSafeValue.Click
         Dim h As IntPtr
+        Dim iChannels As Int32
 
-        iSlot = Convert.ToInt32(cmbDOSlot.Text)
+        Try
+            iSlot = Convert.ToInt32(cmbDOSlot.Text)
+            iChannels = Convert.ToInt32(txtbDOChannels.Text)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Exit Sub
+        End Try
         h = UART.Open("")
 
         Dim uValue As UInt32 = &H0
         Dim rrr As Boolean
-        rrr = PAC_IO.ReadModuleSafeValueDO(h, iSlot, Convert.ToInt32(txtbDOChannels.Text), uValue)
+        rrr = PAC_IO.ReadModuleSafeValueDO(h, iSlot, iChannels, uValue)
 
         textBox_ReadSafeValue.Text = uValue.ToString("x")
 
@@ -141,10 +171,15 @@ Public Class Form1
         Dim vTimeout As Int32
         Dim iErrCode As Int32 = 0
 
-        iSlot = Convert.ToInt32(cmbDOSlot.Text)
+        Try
+            iSlot = Convert.ToInt32(cmbDOSlot.Text)
+            vTimeout = Int16.Parse(txtbWTDTimeout.Text)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Exit Sub
+        End Try
         h = UART.Open("")
 
-        vTimeout = Int16.Parse(txtbWTDTimeout.Text)
         PAC_IO.SetModuleWDTConfig(h, iSlot, 0, vTimeout, 0)
 
         label_WDT_State.Text = "Disable"
@@ -160,14 +195,19 @@ Public Class Form1
 
     End Sub
     Private Sub timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timer1.Tick
-        iSlot = Convert.ToInt32(cmbDOSlot.Text)
-        Dim vTimeout As Int32
+        Try
+            iSlot = Convert.ToInt32(cmbDOSlot.Text)
+            Dim vTimeout As Int32
 
-        vTimeout = Int16.Parse(txtbWTDTimeout.Text)
-        ' Division by 3 is floating point and is rounded to Integer on assignment. Timeout 3 gives
-        ' 500 ms, and 10 gives 1667 ms. A timeout of 0 or less gives an Interval the timer
-        ' rejects.
-        timer1.Interval = (vTimeout / 3) * 500
+            vTimeout = Int16.Parse(txtbWTDTimeout.Text)
+            ' Division by 3 is floating point and is rounded to Integer on assignment. Timeout 3 gives
+            ' 500 ms, and 10 gives 1667 ms. A timeout of 0 or less gives an Interval the timer
+            ' rejects.
+            timer1.Interval = (vTimeout / 3) * 500
+        Catch ex As Exception
+            ' Text that does not parse (e.g. while the user retypes it) or a rejected Interval: the
+            ' refresh goes on with the slot and interval in use.
+        End Try
 
         Dim h As IntPtr
 

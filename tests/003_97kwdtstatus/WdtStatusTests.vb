@@ -64,9 +64,9 @@ Public Class WdtStatusTests
     End Sub
 
     <Fact>
-    Public Sub TimeoutThatIsNotANumberThrowsBeforeThePortOpens()
+    Public Sub TimeoutThatIsNotANumberIsReportedAndNothingIsConfigured()
         Box("txtbWTDTimeout").Text = "abc"
-        Assert.Throws(Of FormatException)(Sub() Button("btnCfgWDT").PerformClick())
+        Assert.Equal("Input string was not in a correct format.", Click(Button("btnCfgWDT")))
         Dim enable As Short, timeout As Integer, overwrite As Integer
         PAC_IO.GetModuleWDTConfig(UART.Open(""), 1, enable, timeout, overwrite)
         Assert.Equal(0S, enable)

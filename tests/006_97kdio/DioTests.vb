@@ -57,10 +57,12 @@ Public Class DioTests
     End Sub
 
     <Fact>
-    Public Sub ChannelThatIsNotANumberThrowsBeforeAnythingIsWritten()
+    Public Sub InputThatIsNotANumberIsReportedAndNothingIsWritten()
+        Box("txtDOValue").Text = "G1"
+        Assert.Equal("Could not find any recognizable digits.", Click(Button("btnWrite")))
         Box("txtDOValue").Text = "1"
         Box("txtDOChannel").Text = ""
-        Assert.Throws(Of InvalidCastException)(Sub() Button("btnWrite").PerformClick())
+        Assert.Equal("Conversion from string """" to type 'Integer' is not valid.", Click(Button("btnWrite")))
         Assert.Equal(0UI, ReadDO())
     End Sub
 End Class

@@ -46,4 +46,11 @@ Public Class DiLatchTests
         Assert.Equal(ModuleNotFound & vbLf & ModuleNotFound & vbLf & ModuleNotFound, Click(Button("btnRead")))
         Assert.Equal(ModuleNotFound, Click(Button("btnClear")))
     End Sub
+
+    <Fact>
+    Public Sub NoSlotChosenIsReported()
+        ChooseSlot(-1)
+        Assert.Equal("Conversion from string """" to type 'Integer' is not valid.", Click(Button("btnRead")))
+        Assert.Equal("Conversion from string """" to type 'Integer' is not valid.", Click(Button("btnClear")))
+    End Sub
 End Class

@@ -40,9 +40,17 @@ Public Class DioTests
     End Sub
 
     <Fact>
-    Public Sub ValueThatIsNotHexThrowsBeforeAnythingIsWritten()
+    Public Sub ValueThatIsNotHexIsReportedAndNothingIsWritten()
         Box("txtDOValue").Text = "G1"
-        Assert.Throws(Of FormatException)(Sub() Button("btnWrite").PerformClick())
+        Assert.Equal("Could not find any recognizable digits.", Click(Button("btnWrite")))
         Assert.Equal(0UI, ReadDO())
+    End Sub
+
+    <Fact>
+    Public Sub NoSlotChosenIsReportedByEachButton()
+        ChooseSlot(-1)
+        For Each name As String In {"btnWrite", "btnClear", "btnRead"}
+            Assert.Equal("Conversion from string """" to type 'Integer' is not valid.", Click(Button(name)))
+        Next
     End Sub
 End Class

@@ -70,4 +70,13 @@ Public Class DioLatchTests
         Box("txtDOWriteValue").Text = "1"
         Assert.Equal(ModuleNotFound, Click(Button("btnWriteDo")))
     End Sub
+
+    <Fact>
+    Public Sub InputThatIsNotANumberIsReportedAndNothingIsWritten()
+        Box("txtDOWriteValue").Text = "G1"
+        Assert.Equal("Could not find any recognizable digits.", Click(Button("btnWriteDo")))
+        Assert.Equal(0UI, ReadDO())
+        ChooseSlot(-1)
+        Assert.Equal("Conversion from string """" to type 'Integer' is not valid.", Click(Button("btnReadDIOValue")))
+    End Sub
 End Class

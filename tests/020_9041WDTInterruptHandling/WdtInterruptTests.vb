@@ -111,6 +111,14 @@ Public Class WdtInterruptTests
     End Sub
 
     <Fact>
+    Public Sub RefreshGoesOnWhileTheTimeoutIsRetyped()
+        EnableWdt("0", "1")
+        Ctl("txtbWTDTimeout").Text = ""
+        Assert.False(Until(Function() Ctl("Label7").Text = "WDT timeout!!", 3000))
+        Assert.Equal(2S, PAC_IO.GetModuleLastOutputSource(h, 2))
+    End Sub
+
+    <Fact>
     Public Sub DisableWdtStopsRefreshAndTheWdtNeverExpires()
         PAC_IO.WriteDO(h, 2, 32, &HFFUI)
         EnableWdt("0", "1")
@@ -123,9 +131,12 @@ Public Class WdtInterruptTests
     End Sub
 
     <Fact>
-    Public Sub TimeoutThatIsNotANumberThrowsBeforeTheWdtIsEnabled()
+    Public Sub InputThatIsNotANumberIsReportedAndTheWdtIsNotEnabled()
+        Find(Of ComboBox)(form, "cmbDOSlot").SelectedIndex = -1
+        Assert.Equal("Conversion from string """" to type 'Integer' is not valid.", Press("btnWriteDO"))
+        Find(Of ComboBox)(form, "cmbDOSlot").SelectedIndex = 2
         Ctl("txtbWTDTimeout").Text = "abc"
-        Assert.Throws(Of FormatException)(Sub() Find(Of Button)(form, "butSetSafeValue").PerformClick())
+        Assert.Equal("Input string was not in a correct format.", Press("butSetSafeValue"))
         Assert.Equal(0S, PAC_IO.GetModuleLastOutputSource(h, 2))
     End Sub
 End Class

@@ -128,9 +128,9 @@ Public Class PwmTests
     End Sub
 
     <Fact>
-    Public Sub FrequencyThatIsNotANumberThrowsBeforeAnyWrite()
+    Public Sub FrequencyThatIsNotANumberIsReportedBeforeAnyWrite()
         Ctl("txtHz0").Text = "abc"
-        Assert.Throws(Of FormatException)(Sub() Find(Of Button)(form, "btnPWM0").PerformClick())
+        Assert.Equal("Input string was not in a correct format.", Press("btnPWM0"))
         Dim count As Integer
         PWM.GetPWMPulseCount(h, 7, 0, count)
         Assert.Equal(0, count)

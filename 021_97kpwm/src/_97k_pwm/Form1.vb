@@ -44,24 +44,37 @@ Public Class Form1
         hz = Short.Parse(CType(sender, Button).Tag.ToString())
 
         Dim bRtnVal As Boolean = False
+        Dim freq As UInt32, duty As Single, count As Integer
+        ' Empty or non-numeric text makes Convert throw a FormatException, which is reported before
+        ' the port is opened and before any write.
+        Try
+            freq = Convert.ToUInt32(txthz(hz).Text)
+            duty = Convert.ToSingle(dty(hz).Text)
+            count = Convert.ToInt32(pulsecnt(hz).Text)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Exit Sub
+        End Try
         hPort = UART.Open("")
 
-        ' Empty or non-numeric text makes Convert throw a FormatException before any write.
-        bRtnVal = PWM.SetPWMFrequency(hPort, slotIndex, hz, Convert.ToUInt32(txthz(hz).Text))
+        bRtnVal = PWM.SetPWMFrequency(hPort, slotIndex, hz, freq)
         If bRtnVal = False Then
             Dim dwError As UInt32 = ErrHandling.GetLastError()
             MessageBox.Show(CType(dwError, ErrCode).ToString & vbLf & "Error Code: 0x" & dwError.ToString("X"))
-            ' Only a frequency failure skips the remaining writes. The later results are not
-            ' checked.
+            ' Each failed write skips the writes after it.
             GoTo CloseConnection
         End If
 
-        bRtnVal = PWM.SetPWMDuty(hPort, slotIndex, hz, Convert.ToSingle(dty(hz).Text))
+        bRtnVal = PWM.SetPWMDuty(hPort, slotIndex, hz, duty)
 
-        bRtnVal = PWM.SetPWMPulseCount(hPort, slotIndex, hz, Convert.ToInt32(pulsecnt(hz).Text))
+        bRtnVal = bRtnVal AndAlso PWM.SetPWMPulseCount(hPort, slotIndex, hz, count)
 
         ' Index 0 is "Burst Count" and 1 is "Continuos". With nothing selected, -1 is sent.
-        bRtnVal = PWM.SetPWMMode(hPort, slotIndex, hz, CShort(mode(hz).SelectedIndex))
+        bRtnVal = bRtnVal AndAlso PWM.SetPWMMode(hPort, slotIndex, hz, CShort(mode(hz).SelectedIndex))
+        If bRtnVal = False Then
+            Dim dwError As UInt32 = ErrHandling.GetLastError()
+            MessageBox.Show(CType(dwError, ErrCode).ToString & vbLf & "Error Code: 0x" & dwError.ToString("X"))
+        End If
         ' Must run before UART.Close, because it reads through the open hPort.
         Call GetPWMConfig(hz)
 
