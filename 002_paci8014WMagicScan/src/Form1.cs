@@ -182,9 +182,9 @@ namespace pac_i8014W_MagicScan
 
         private void timer1_Tick(object sender, System.EventArgs e)
         {
-            // The worker sets totalScanned; once it reaches TargetCnt the timer stops itself and
-            // fills the data list, so readings are shown only after the full target arrives.
-            if (totalScanned >= TargetCnt)
+            // The worker sets totalScanned; once it reaches TargetCnt, or the worker has ended on a
+            // timeout, the timer stops itself and fills the data list with what arrived.
+            if (totalScanned >= TargetCnt || !ScanThread.IsAlive)
             {
                 timer1.Enabled = false;
                 ShowAI();
@@ -230,6 +230,10 @@ namespace pac_i8014W_MagicScan
                 MessageBox.Show("Please Configure the Magic Scan Parameters first","Error");
                 return;
             }
+            // Ignored while the worker still reads: a second one would share hexData and
+            // totalScanned with it.
+            if (ScanThread != null && ScanThread.IsAlive)
+                return;
 
             if (triggerSource == 2)          
                  lstMsg.Items.Add(string.Format("Wait for external trigger signal source to {0} .....", StateStr[triggerState]));
@@ -272,18 +276,13 @@ namespace pac_i8014W_MagicScan
                     T2 = GetTickCount() - T1;
                     pac8014W.StopMagicScan(slotIndex);
 
+                    // The loop then ends; the timer sees the worker end, stops and shows the data.
                     ThreadFlag = false;
-                    // Abort is called from inside the worker itself, which ends this loop by
-                    // throwing; the Join and the timer line after it are reached only if Abort
-                    // does not throw at once.
-                    ScanThread.Abort();
-                    ScanThread.Join();
-                    timer1.Enabled = false;
                 }
 
                 if (rdWords > 0)
                 {
-                    // hexData holds 8192 words, so TargetCnt above 8192 would index past its end.
+                    // hexData holds 8192 words; Setting refuses a TargetCnt above that.
                     for (int i = 0; i < rdWords; i++)
                         hexData[totalScanned + i] = rdData[i];
                     totalScanned += rdWords;
@@ -387,6 +386,11 @@ namespace pac_i8014W_MagicScan
                                };
             string[] str = new string[2];
 
+            // Ignored while the worker still reads: a count below what it holds would leave it
+            // reading forever.
+            if (ScanThread != null && ScanThread.IsAlive)
+                return;
+
             lstMsg.Items.Clear();
             // Combo index 0 means 1 channel, so the count is 1 to 16.
             scanChCount = (short)(cboChCnt.SelectedIndex + 1);
@@ -399,8 +403,14 @@ namespace pac_i8014W_MagicScan
             }
           
 
-            // Convert throws on text that is not a number, and ConfigFlag then stays false.
-            sampleRate = Convert.ToSingle(txtSampleRate.Text);
+            // A rate or count that is not a number, or a count that hexData cannot hold, is refused
+            // before the card is configured, and Start stays blocked until a valid Setting.
+            if (!float.TryParse(txtSampleRate.Text, out sampleRate) || !short.TryParse(txtTargetCnt.Text, out TargetCnt) || TargetCnt < 1 || TargetCnt > hexData.Length)
+            {
+                ConfigFlag = false;
+                MessageBox.Show("Please enter a number for the sample rate and a target count of 1 to " + hexData.Length.ToString(), "Error");
+                return;
+            }
 
             // Scan mode is 1-based for the card, hence the +1 here and the -1 when looking up
             // ModeStr.
@@ -411,9 +421,6 @@ namespace pac_i8014W_MagicScan
 
             lstMsg.Items.Add(string.Format("The Magic Scan Configurations of I-8014W are:"));
 
-            // TargetCnt is parsed after ConfigMagicScan, so text that is not a number throws with
-            // the card already configured and ConfigFlag still false.
-            TargetCnt = Convert.ToInt16(txtTargetCnt.Text);
             lstMsg.Items.Add(string.Format("Scan channel count = {0}, Total sample count ={1}",scanChCount,TargetCnt));
             for (i = 0; i < scanChCount; i++)
                 lstMsg.Items.Add(string.Format("CH[{0}]= {1} Gain[{2}]= {3} ( {4} )",

@@ -298,7 +298,15 @@ namespace pac_i8014W_MagicScan
 
 			}
 
-			sampleRate =Convert.ToSingle(txtSampleRate.Text);
+			// A rate or count that is not a number, or a count below 1, is refused before the card
+			// is configured, and Start stays blocked until a valid Setting.
+			short count;
+			if(!float.TryParse(txtSampleRate.Text,out sampleRate) || !short.TryParse(txtTargetCnt.Text,out count) || count < 1)
+			{
+				ConfigFlag = false;
+				MessageBox.Show("Please enter a number for the sample rate and a target count of 1 to "+short.MaxValue.ToString(),"Error");
+				return;
+			}
 			// Scan mode is 1-based when passed to the card. ModeStr is therefore indexed with
 			// scanMode - 1.
 			scanMode =(short)(cboScanMode.SelectedIndex+1);
@@ -310,9 +318,7 @@ namespace pac_i8014W_MagicScan
 			pac8014WNet.pac8014W.ConfigMagicScan( slotIndex, chArr, gainArr, scanChCount,sampleRate,scanMode,triggerSource,triggerState,ref realsampleRate);
 
 			lstMsg.Items.Add(string.Format("The Magic Scan Configurations of I-8014W are:") );
-			// Convert.ToInt16 throws on text that is not a number or is above 32767. The same
-			// applies to ToSingle for the sample rate.
-			TargetCnt=Convert.ToInt16( txtTargetCnt.Text );
+			TargetCnt=count;
 
 			lstMsg.Items.Add( string.Format("Scan channel count = {0}, Total sample count ={1}",scanChCount,TargetCnt) );
 			for (i=0;i<scanChCount;i++)

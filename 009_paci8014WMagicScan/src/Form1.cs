@@ -67,7 +67,7 @@ namespace pac_i8014W_MagicScan
 		private static int runCnt=0;
 
 		/// <summary>
-		/// Room for two FIFOs' worth of raw samples, 8192 values; TargetCnt is not checked against
+		/// Room for two FIFOs' worth of raw samples, 8192 values; Setting refuses a TargetCnt above
 		/// this size.
 		/// </summary>
 		private short[] hexData = new short[MAX_FIFO*2];
@@ -1178,9 +1178,9 @@ namespace pac_i8014W_MagicScan
 		private void timer1_Tick(object sender, System.EventArgs e)
 		{
 			// Completion is detected on the UI thread by polling the count the scan thread
-			// updates; ShowAI fills the list box here so that controls are touched only from the
-			// UI thread.
-			if(totalScanned >= TargetCnt )
+			// updates, or the end of that thread after a timeout; ShowAI fills the list box here so
+			// that controls are touched only from the UI thread.
+			if(totalScanned >= TargetCnt || !ScanThread.IsAlive)
 			{
 				timer1.Enabled = false;
 				ShowAI();
@@ -1214,6 +1214,10 @@ namespace pac_i8014W_MagicScan
 				MessageBox.Show ("Please Configure the Magic Scan Parameters first","Error");
 				return;
 			}
+			// Ignored while the scan thread still reads: a second one would share hexData and
+			// totalScanned with it.
+			if(ScanThread != null && ScanThread.IsAlive)
+				return;
 
 			// Source index 2 is the external trigger; the scan does not begin until that signal
 			// reaches the chosen state.
@@ -1245,16 +1249,12 @@ namespace pac_i8014W_MagicScan
 				iRet = pac8014WNet.pac8014W.ReadFIFO (slotIndex,tmpData,(short)(TargetCnt -totalScanned),ref scanCount);
 
 				// A return of -6 is treated as a timeout: the scan is stopped and the loop ends
-				// with whatever was collected, so the timer never sees totalScanned reach
-				// TargetCnt and ShowAI is not called from this path.
+				// with whatever was collected; the timer sees the thread end, stops and shows it.
 				if(iRet == -6)//timeout
 				{
 					T2 = GetTickCount() - T1;
 					pac8014WNet.pac8014W.StopMagicScan (slotIndex);
 					ThreadFlag = false;
-					ScanThread.Abort();
-					ScanThread.Join();
-					timer1.Enabled = false;
 				}
 			
 				if(scanCount >0)
@@ -1264,8 +1264,7 @@ namespace pac_i8014W_MagicScan
 					for(int i=0;i<scanCount;i++)
 						hexData[totalScanned+i] = tmpData[i];
 					// totalScanned is a short written here on the scan thread and read by the
-					// timer on the UI thread; TargetCnt comes from Convert.ToInt16, so it stays
-					// within 32767.
+					// timer on the UI thread; Setting keeps TargetCnt within hexData's 8192.
 					totalScanned += scanCount;
 					if(totalScanned >= TargetCnt)
 					{
@@ -1355,6 +1354,10 @@ namespace pac_i8014W_MagicScan
 			int i;
 			ComboBox[] cboTypeArr = new ComboBox[16]{this.cboType0,this.cboType1,this.cboType2,this.cboType3,this.cboType4,this.cboType5,this.cboType6,this.cboType7,this.cboType8,this.cboType9,this.cboType10,this.cboType11,this.cboType12,this.cboType13,this.cboType14,this.cboType15};
 			ComboBox[] cboChArr = new ComboBox[16]{this.cboChArr0,this.cboChArr1,this.cboChArr2,this.cboChArr3,this.cboChArr4,this.cboChArr5,this.cboChArr6,this.cboChArr7,this.cboChArr8,this.cboChArr9,this.cboChArr10,this.cboChArr11,this.cboChArr12,this.cboChArr13,this.cboChArr14,this.cboChArr15};
+			// Ignored while the scan thread still reads: a count below what it holds would leave it
+			// reading forever.
+			if(ScanThread != null && ScanThread.IsAlive)
+				return;
 			this.lstMsg.Items.Clear();
 
 			// The combo lists 1 to 16, so scanChCount is always 1 to 16 and never zero, which
@@ -1367,7 +1370,14 @@ namespace pac_i8014W_MagicScan
 				lstMsg.Items.Add(string.Format("Selected Magic Scan Channel Gain Array[{0}] C = {1}  G ={2}",i,chArr[i],gainArr[i]));
 			}
 
-			sampleRate = Convert.ToSingle(this.txtSampleRate.Text );
+			// A rate or count that is not a number, or a count that hexData cannot hold, is refused
+			// before the module is configured, and Start stays blocked until a valid Setting.
+			if(!float.TryParse(this.txtSampleRate.Text, out sampleRate) || !short.TryParse(this.txtTargetCnt.Text, out TargetCnt) || TargetCnt < 1 || TargetCnt > hexData.Length)
+			{
+				ConfigFlag = false;
+				MessageBox.Show ("Please enter a number for the sample rate and a target count of 1 to "+ hexData.Length.ToString(),"Error");
+				return;
+			}
 			// The driver's scan modes start at 1, combo indices at 0; ModeStr is indexed with
 			// scanMode-1 for that reason.
 			scanMode = (short)(cboScanMode.SelectedIndex +1);
@@ -1387,9 +1397,6 @@ namespace pac_i8014W_MagicScan
 
 			//Show Info
 			lstMsg.Items.Add (string.Format("The Magic Scan Configurations of I-8014W are:"));
-			// Read after ConfigMagicScan; a non-numeric or out-of-range entry throws here,
-			// ConfigFlag then stays false, and Start stays blocked.
-			TargetCnt = Convert.ToInt16(this.txtTargetCnt.Text );
 			lstMsg.Items.Add(string.Format("Scan channel count = {0}, Total sample count ={1}",scanChCount,TargetCnt));
 
 			for(i=0;i<scanChCount;i++)

@@ -64,8 +64,8 @@ namespace pac_i8014W_MagicScan
         private void timer1_Tick(object sender, EventArgs e)
         {                
             // The UI thread polls the shared counter that the scan thread advances. Readings are
-            // listed only once the target count is reached.
-            if ( totalScanned >= TargetCnt)
+            // listed once the target count is reached, or the scan thread has ended on a timeout.
+            if ( totalScanned >= TargetCnt || !ScanThread.IsAlive)
             {
                 timer1.Enabled = false;
                 ShowAI();
@@ -99,6 +99,10 @@ namespace pac_i8014W_MagicScan
 
         private void btnStart_Click(object sender, EventArgs e)
         {
+            // Ignored while the scan thread still reads: a second one would share hexData and
+            // totalScanned with it.
+            if (ScanThread != null && ScanThread.IsAlive)
+                return;
             if(ConfigFlag==false)
             {
                 MessageBox.Show("Please Configure the Magic Scan Parameters first","Error");
@@ -135,14 +139,11 @@ namespace pac_i8014W_MagicScan
 	    do{
 		nRet = pac8014W.ReadFIFO(slotIndex, DataBuffer, (Int16)(TargetCnt-totalScanned), ref nRead);
 		// A return of -6 from ReadFIFO ends the run. The elapsed time is recorded and the scan is
-		// stopped before the thread ends itself.
+		// stopped; the loop then ends, and the timer sees the thread end and lists the data.
 		if (nRet ==(Int16)(-6)) {
 		    T2 = GetTickCount()-T1;              
 		    pac8014W.StopMagicScan(slotIndex);
 		    ThreadFlag=false;
-		    ScanThread.Abort();
-		    ScanThread.Join();
-		    timer1.Enabled = false;
 		}		
             
 		// nRead can be zero when the FIFO has nothing yet. The loop then just sleeps and polls
@@ -229,6 +230,10 @@ namespace pac_i8014W_MagicScan
                                     cboType8,cboType9,cboType10,cboType11,cboType12,cboType13,cboType14,cboType15};
             ComboBox[] cboChArr = {cboChArr0,cboChArr1,cboChArr2,cboChArr3,cboChArr4,cboChArr5,cboChArr6,cboChArr7,
                                     cboChArr8,cboChArr9,cboChArr10,cboChArr11,cboChArr12,cboChArr13,cboChArr14,cboChArr15};
+            // Ignored while the scan thread still reads: a count below what it holds would leave it
+            // reading forever.
+            if (ScanThread != null && ScanThread.IsAlive)
+                return;
             
             lstMsg.Items.Clear(); 
             // The combo lists counts 1..16 at indices 0..15.
@@ -241,7 +246,14 @@ namespace pac_i8014W_MagicScan
                 lstMsg.Items.Add(string.Format("Selected Magic Scan Channel Gain Array[{0}] C = {1}  G ={2}", n,chArr[n],gainArr[n]));                 
             }      
            
-            sampleRate = Convert.ToSingle(txtSampleRate.Text);
+            // A rate or count that is not a number, or a count that hexData cannot hold, is refused
+            // before the module is configured, and Start stays blocked until a valid Setting.
+            if (!Single.TryParse(txtSampleRate.Text, out sampleRate) || !Int16.TryParse(txtTargetCnt.Text, out TargetCnt) || TargetCnt < 1 || TargetCnt > hexData.Length)
+            {
+                ConfigFlag = false;
+                MessageBox.Show("Please enter a number for the sample rate and a target count of 1 to " + hexData.Length.ToString(), "Error");
+                return;
+            }
             // The combo index is 0-based, but scan modes are 1-based, hence the +1. ModeStr is
             // indexed with scanMode-1 to match.
             scanMode = (Int16)(cboScanMode.SelectedIndex+1);
@@ -257,9 +269,6 @@ namespace pac_i8014W_MagicScan
             pac8014W.ConfigMagicScan(slotIndex, chArr, gainArr, scanChCount, 
                                 sampleRate, scanMode, triggerSource, triggerState, ref realsampleRate);            
             lstMsg.Items.Add(string.Format("The Magic Scan Configurations of I-8014W are:"));            
-            // TargetCnt is an Int16 parsed from text. Non-numeric input or values over 32767 throw
-            // here.
-            TargetCnt = (Int16)Convert.ToInt16(txtTargetCnt.Text);
             lstMsg.Items.Add(string.Format("Scan channel count = {0}, Total sample count ={1}", scanChCount,TargetCnt));            
             for(n=0; n<scanChCount; n++)
             {

@@ -114,6 +114,57 @@ public class MagicScanTests : MagicScanForm
     }
 
     [Fact]
+    public void SettingRefusesACountThatIsNoNumberOrBelowOneAndStartThenAsksForTheConfiguration()
+    {
+        foreach (string count in new[] { "ten", "-1" })
+        {
+            Configure("2000", "4", 0, 0);
+            Get<TextBox>("txtTargetCnt").Text = count;
+            Assert.StartsWith("Please enter a number for the sample rate and a target count of 1 to ", Click(Get<Button>("btnSet")));
+            Assert.Equal("Please Configure the Magic Scan Parameters first", ClickOnScanTab("btnStart"));
+            Get<TabControl>("tb14w").SelectedIndex = 0;
+        }
+    }
+
+    [Fact]
+    public void StartWhileAScanRunsLeavesThatScanToFinish()
+    {
+        Configure("20", "20", 0, 0);
+        TextBox count = Get<TextBox>("txtDataCnt");
+        ClickOnScanTab("btnStart");
+        Assert.True(Until(() => count.Text != "" && int.Parse(count.Text) >= 10, 3000));
+        ClickOnScanTab("btnStart");
+        Assert.InRange(int.Parse(count.Text), 10, 20);
+        Assert.True(Until(() => Get<ListBox>("lstData").Items.Count == 20, 3000));
+    }
+
+    [Fact]
+    public void SettingWhileAScanRunsLeavesThatScanToFinish()
+    {
+        Configure("20", "20", 0, 0);
+        TextBox count = Get<TextBox>("txtDataCnt");
+        ClickOnScanTab("btnStart");
+        Assert.True(Until(() => count.Text != "" && int.Parse(count.Text) >= 10, 3000));
+        Get<TabControl>("tb14w").SelectedIndex = 0;
+        Get<TextBox>("txtTargetCnt").Text = "5";
+        Click(Get<Button>("btnSet"));
+        Assert.True(Until(() => Get<ListBox>("lstData").Items.Count == 20, 3000));
+    }
+
+    [Fact]
+    public void AScanThatTimesOutShowsWhatItGatheredInPlaceOfTheLastOne()
+    {
+        Configure("2000", "4", 0, 0);
+        Scan(4);
+        Get<TabControl>("tb14w").SelectedIndex = 0;
+        Get<ComboBox>("cboTrigSrc").SelectedIndex = 2;
+        Configure("2000", "4", 0, 0);
+        ClickOnScanTab("btnStart");
+        Assert.True(Until(() => Get<ListBox>("lstData").Items.Count == 0, 3000));
+        Assert.Equal("0", Get<TextBox>("txtDataCnt").Text);
+    }
+
+    [Fact]
     public void SaveWritesOneRowPerPassOverTheScanList()
     {
         Configure("2000", "5", 0, 0, 1, 0);
