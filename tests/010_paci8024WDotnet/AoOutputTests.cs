@@ -58,34 +58,20 @@ namespace Tests
         }
 
         [Theory]
-        [InlineData(0, "10.5")]
-        [InlineData(1, "-0.1")]
-        [InlineData(2, "32768")]
-        [InlineData(3, "-1")]
-        public void ValueOutOfItsTypesRangeIsReportedAndNotWritten(int type, string value)
+        [InlineData(0, "10.5", "Output Data out of range")]
+        [InlineData(1, "-0.1", "Output Data out of range")]
+        [InlineData(2, "32768", "Output Data out of range")]
+        [InlineData(3, "-1", "Output Data out of range")]
+        [InlineData(1, "ten", "Output Data is not a number")]
+        [InlineData(2, "1.5", "Output Data is not a number")]
+        public void ValueOutOfItsTypesRangeOrNoNumberOfItsTypeIsReportedAndNotWritten(int type, string value, string status)
         {
             Combo("cboSlotIndex").SelectedIndex = 3;
             Combo("cboRange").SelectedIndex = type;
             Combo("cboChIndex").SelectedIndex = 0;
             Find<TextBox>(form, "txtAO").Text = value;
             Click(Find<Button>(form, "btnAO"));
-            Assert.Equal("Output Data out of range", Find<StatusBar>(form, "sBar").Text);
-            Assert.Empty(outputs.Take());
-        }
-
-        [Theory]
-        [InlineData(0, "")]
-        [InlineData(1, "ten")]
-        [InlineData(2, "1.5")]
-        [InlineData(3, "")]
-        public void ValueThatIsNoNumberOfItsTypeIsReportedAndNotWritten(int type, string value)
-        {
-            Combo("cboSlotIndex").SelectedIndex = 3;
-            Combo("cboRange").SelectedIndex = type;
-            Combo("cboChIndex").SelectedIndex = 0;
-            Find<TextBox>(form, "txtAO").Text = value;
-            Click(Find<Button>(form, "btnAO"));
-            Assert.Equal("Output Data is not a number", Find<StatusBar>(form, "sBar").Text);
+            Assert.Equal(status, Find<StatusBar>(form, "sBar").Text);
             Assert.Empty(outputs.Take());
         }
 
