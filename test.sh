@@ -8,10 +8,15 @@ dotnet build build.proj -nologo -v q || { echo "0 passed, 1 failed"; exit 1; }
 runner=$(ls "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 export MONO_IOMAP=all
 passed=0 failed=0
+# An assembly has 5 minutes; a run that Mono's crash reporter hangs is ended then.
+run() { timeout -k 10 300 mono "$runner" "$1" -parallel none -noappdomain 2>&1; }
 for dll in tests/*/bin/Debug/*.Tests.dll; do
-    out=$(mono "$runner" "$dll" -parallel none -noappdomain 2>&1)
-    # Where the X server did not take the connection at once, the assembly runs again.
-    if echo "$out" | grep -q 'Could not open display'; then sleep 2; out=$(mono "$runner" "$dll" -parallel none -noappdomain 2>&1); fi
+    out=$(run "$dll")
+    # Where the X server did not take the connection at once, or the runtime crashed natively in
+    # the graphics libraries (seen rarely under Xvfb) or hung, the assembly runs again.
+    if echo "$out" | grep -qE 'Could not open display|Native Crash Reporting' || ! echo "$out" | grep -q 'Total: '; then
+        sleep 2; out=$(run "$dll")
+    fi
     echo "$out"
     line=$(echo "$out" | grep -E '^ +[^ ]+ +Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+, Skipped: [0-9]+' | tail -1)
     if [ -z "$line" ]; then failed=$((failed + 1)); continue; fi
