@@ -126,13 +126,20 @@ public class MagicScanTests : MagicScanForm
         }
     }
 
-    [Fact]
-    public void StartWhileAScanRunsLeavesThatScanToFinish()
+    // Starts a scan of 20 samples at 20 Hz and waits until it has gathered half of them.
+    TextBox StartASlowScanAndWaitForHalf()
     {
         Configure("20", "20", 0, 0);
         TextBox count = Get<TextBox>("txtDataCnt");
         ClickOnScanTab("btnStart");
         Assert.True(Until(() => count.Text != "" && int.Parse(count.Text) >= 10, 3000));
+        return count;
+    }
+
+    [Fact]
+    public void StartWhileAScanRunsLeavesThatScanToFinish()
+    {
+        TextBox count = StartASlowScanAndWaitForHalf();
         ClickOnScanTab("btnStart");
         Assert.InRange(int.Parse(count.Text), 10, 20);
         Assert.True(Until(() => Get<ListBox>("lstData").Items.Count == 20, 3000));
@@ -141,10 +148,7 @@ public class MagicScanTests : MagicScanForm
     [Fact]
     public void SettingWhileAScanRunsLeavesThatScanToFinish()
     {
-        Configure("20", "20", 0, 0);
-        TextBox count = Get<TextBox>("txtDataCnt");
-        ClickOnScanTab("btnStart");
-        Assert.True(Until(() => count.Text != "" && int.Parse(count.Text) >= 10, 3000));
+        StartASlowScanAndWaitForHalf();
         Get<TabControl>("tb14w").SelectedIndex = 0;
         Get<TextBox>("txtTargetCnt").Text = "5";
         Click(Get<Button>("btnSet"));
