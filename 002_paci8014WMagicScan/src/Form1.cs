@@ -203,7 +203,7 @@ namespace pac_i8014W_MagicScan
         private void cboSlot_SelectedIndexChanged(object sender, System.EventArgs e)
         {
             int status = -1;
-            string[] btnStr = { "Differential", "Single Ended" };
+            string[] JumperStr = { "Differential", "Single Ended" };
 
             status = pac8014W.Init((short)cboSlot.SelectedIndex);
             if (status == 0)
@@ -211,7 +211,7 @@ namespace pac_i8014W_MagicScan
                 slotIndex = (short)cboSlot.SelectedIndex;
                 jumper = pac8014W.SingleEndJumper(slotIndex);
                 // The jumper value is used as an index, so only 0 or 1 is expected.
-                lbJumper.Text = btnStr[jumper];
+                lbJumper.Text = JumperStr[jumper];
             }
             else
             {
@@ -381,7 +381,7 @@ namespace pac_i8014W_MagicScan
             ComboBox[] cboType = { cboType0, cboType1, cboType2, cboType3, cboType4, cboType5, cboType6, cboType7,
                                    cboType8, cboType9, cboType10, cboType11, cboType12, cboType13, cboType14, cboType15
                                  };
-            ComboBox[] cboQty = { cboChArr0, cboChArr1, cboChArr2, cboChArr3, cboChArr4, cboChArr5, cboChArr6, cboChArr7,
+            ComboBox[] cboChArr = { cboChArr0, cboChArr1, cboChArr2, cboChArr3, cboChArr4, cboChArr5, cboChArr6, cboChArr7,
                                  cboChArr8,cboChArr9,cboChArr10,cboChArr11,cboChArr12,cboChArr13,cboChArr14,cboChArr15
                                };
             string[] str = new string[2];
@@ -396,7 +396,7 @@ namespace pac_i8014W_MagicScan
             scanChCount = (short)(cboChCnt.SelectedIndex + 1);
             for (i = 0; i < scanChCount; i++)
             {
-                chArr[i] = (short)cboQty[i].SelectedIndex;
+                chArr[i] = (short)cboChArr[i].SelectedIndex;
                 gainArr[i] = (short)cboType[i].SelectedIndex;
                 lstMsg.Items.Add(string.Format("Selected Magic Scan Channel Gain Array[{0}] C = {1}  G ={2}",
                                                 i, chArr[i], gainArr[i]));
