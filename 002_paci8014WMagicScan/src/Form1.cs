@@ -142,7 +142,7 @@ namespace pac_i8014W_MagicScan
         string[] SourceStr = { "Software Command", "Internal Interrupt Signal", "External Trigger Signal" };
         string[] StateStr = { "High", "Low" };
         float realsampleRate=0;
-        short[] hexData = new short[4096*2];
+        short[] hexData = new short[MAX_FIFO*2];
         short totalScanned = 0;       
         private bool ConfigFlag = false;
         private bool ThreadFlag = false;
