@@ -1240,7 +1240,7 @@ namespace pac_i8014W_MagicScan
 		private void ReadFUN()
 		{
 			short iRet;				
-			short[] tmpData = new short[4096];
+			short[] tmpData = new short[MAX_FIFO];
 			short scanCount =0;
 			while(ThreadFlag == true )
 			{
