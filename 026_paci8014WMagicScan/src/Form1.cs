@@ -134,7 +134,7 @@ namespace pac_i8014W_MagicScan
         private void ReadFUN()
         {
 	    Int16 nRet;
-	    Int16[] DataBuffer=new Int16[4096];
+	    Int16[] DataBuffer=new Int16[MAX_FIFO];
 	    Int16 nRead=0;	    
 	    do{
 		nRet = pac8014W.ReadFIFO(slotIndex, DataBuffer, (Int16)(TargetCnt-totalScanned), ref nRead);
