@@ -79,18 +79,18 @@ namespace pac_i8014W_MagicScan
         private void cboSlot_SelectedIndexChanged(object sender, EventArgs e)
         {
             Int32 nRet=-1;
-            String[] lanString = new String[2];
-            lanString[0] = "Differential";
-            lanString[1] = "Single Ended" ;   
+            String[] JumperStr = new String[2];
+            JumperStr[0] = "Differential";
+            JumperStr[1] = "Single Ended" ;   
             // Init's return value shows whether the module answers at this slot. Only on success
             // is the slot stored and the wiring mode read.
             nRet = pac8014W.Init((Int16)cboSlot.SelectedIndex);
             if( nRet ==0){
                 slotIndex = (Int16)cboSlot.SelectedIndex;
                 jumper = pac8014W.SingleEndJumper((Int16)slotIndex);
-                // SingleEndJumper's result indexes lanString: 0 is Differential, 1 is Single
+                // SingleEndJumper's result indexes JumperStr: 0 is Differential, 1 is Single
                 // Ended.
-                lbJumper.Text = lanString[jumper];
+                lbJumper.Text = JumperStr[jumper];
             }else
             {
                 MessageBox.Show("I-8014W is not at slot "+(cboSlot.SelectedIndex).ToString());   
