@@ -73,7 +73,7 @@ namespace pac_i8014W_MagicScan
             txtDataCnt .Text = totalScanned.ToString();
             // T2 holds GetTickCount milliseconds from scan start to stop. It stays at its last
             // value until a run finishes.
-            txtTicks.Text = (T2).ToString();
+            txtTicks.Text = T2.ToString();
         }
 
         private void cboSlot_SelectedIndexChanged(object sender, EventArgs e)
@@ -87,13 +87,13 @@ namespace pac_i8014W_MagicScan
             nRet = pac8014W.Init((Int16)cboSlot.SelectedIndex);
             if( nRet ==0){
                 slotIndex = (Int16)cboSlot.SelectedIndex;
-                jumper = pac8014W.SingleEndJumper((Int16)slotIndex);
+                jumper = pac8014W.SingleEndJumper(slotIndex);
                 // SingleEndJumper's result indexes JumperStr: 0 is Differential, 1 is Single
                 // Ended.
                 lbJumper.Text = JumperStr[jumper];
             }else
             {
-                MessageBox.Show("I-8014W is not at slot "+(cboSlot.SelectedIndex).ToString());   
+                MessageBox.Show("I-8014W is not at slot "+cboSlot.SelectedIndex.ToString());   
             }
         }
 
@@ -112,7 +112,7 @@ namespace pac_i8014W_MagicScan
                 // before starting.
                 if(triggerSource == 2)
                 {
-                    lstMsg.Items.Add(string.Format("Wait for external trigger signal source to {0} .....",StateStr[(int)triggerState]));
+                    lstMsg.Items.Add(string.Format("Wait for external trigger signal source to {0} .....",StateStr[triggerState]));
                 }                                 
                 // The counter is reset before the scan starts, so the timer and the reader both
                 // see a fresh run.
@@ -140,7 +140,7 @@ namespace pac_i8014W_MagicScan
 		nRet = pac8014W.ReadFIFO(slotIndex, DataBuffer, (Int16)(TargetCnt-totalScanned), ref nRead);
 		// A return of -6 from ReadFIFO ends the run. The elapsed time is recorded and the scan is
 		// stopped; the loop then ends, and the timer sees the thread end and lists the data.
-		if (nRet ==(Int16)(-6)) {
+		if (nRet == -6) {
 		    T2 = GetTickCount()-T1;              
 		    pac8014W.StopMagicScan(slotIndex);
 		    ThreadFlag=false;
@@ -181,7 +181,7 @@ namespace pac_i8014W_MagicScan
             {   
                // Samples are interleaved across the scan list, so j % scanChCount picks the gain
                // and channel for sample j. With 3 channels, sample 7 belongs to scan entry 1.
-               pac8014W.CalibrateData(slotIndex,(Int16)(gainArr[(int)(j % scanChCount)]), (Int16)(hexData[j]), ref AI);
+               pac8014W.CalibrateData(slotIndex,gainArr[j % scanChCount], hexData[j], ref AI);
                lstData.Items.Add(string.Format("CH[{0}]= {1}", chArr[j % scanChCount],AI));
             }  
         }
@@ -203,7 +203,7 @@ namespace pac_i8014W_MagicScan
             float AIvalue=0;
             for (int a=0; a<totalScanned; a++)
             {
-                pac8014W.CalibrateData(slotIndex,(Int16)(gainArr[(int)(a % scanChCount)]),(Int16)(hexData[a]), ref AIvalue);
+                pac8014W.CalibrateData(slotIndex,gainArr[a % scanChCount],hexData[a], ref AIvalue);
                 // Each CSV row holds one full pass over the scan list. Column 0 is the index of
                 // the row's first sample, then one calibrated value per channel. With 2 channels,
                 // samples 0..3 give rows "0,v0,v1" and "2,v2,v3".
