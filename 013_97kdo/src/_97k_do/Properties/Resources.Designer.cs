@@ -19,7 +19,7 @@ namespace _97k_do.Properties
         {
             get
             {
-                if ((object)_resMgr == null)
+                if (_resMgr == null)
                 {
                     ResourceManager resourceManager = new ResourceManager("_97k_do.Properties.Resources", typeof(Resources).Assembly);
                     _resMgr = resourceManager;
