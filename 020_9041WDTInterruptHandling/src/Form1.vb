@@ -153,8 +153,7 @@ Public Class Form1
         h = UART.Open("")
 
         Dim uValue As UInt32 = &H0
-        Dim rrr As Boolean
-        rrr = PAC_IO.ReadModuleSafeValueDO(h, iSlot, iChannels, uValue)
+        PAC_IO.ReadModuleSafeValueDO(h, iSlot, iChannels, uValue)
 
         textBox_ReadSafeValue.Text = uValue.ToString("x")
 
