@@ -48,13 +48,13 @@ Public Class Form1
         Dim hComm As IntPtr
         Dim iEnable As Short
         Dim iTimeout As Integer = 0
-        Dim ICmdIdex As Integer
-        ICmdIdex = 0
+        Dim iOverwrite As Integer
+        iOverwrite = 0
 
 
 
         hComm = UART.Open("")
-        If PAC_IO.GetModuleWDTConfig(hComm, iSlot, iEnable, iTimeout, ICmdIdex) = False Then
+        If PAC_IO.GetModuleWDTConfig(hComm, iSlot, iEnable, iTimeout, iOverwrite) = False Then
             Dim errCode As UInt32
             errCode = ErrHandling.GetLastError()
             MessageBox.Show(CType(errCode, ErrCode).ToString & vbLf & _
