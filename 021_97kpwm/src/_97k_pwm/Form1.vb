@@ -33,31 +33,30 @@ Public Class Form1
 
     Private Sub ConfigPWMSettings(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPWM6.Click, btnPWM7.Click, btnPWM5.Click, btnPWM4.Click, btnPWM3.Click, btnPWM2.Click, btnPWM1.Click, btnPWM0.Click
 
-        Dim hz As Short = 0
+        Dim chIndex As Short = 0
         Dim txthz() As TextBox = {txtHz0, txtHz1, txtHz2, txtHz3, txtHz4, txtHz5, txtHz6, txtHz7}
         Dim dty() As TextBox = {txtDuty0, txtDuty1, txtDuty2, txtDuty3, txtDuty4, txtDuty5, txtDuty6, txtDuty7}
         Dim mode() As ComboBox = {cboMode0, cboMode1, cboMode2, cboMode3, cboMode4, cboMode5, cboMode6, cboMode7}
         Dim pulsecnt() As TextBox = {txtCnt0, txtCnt1, txtCnt2, txtCnt3, txtCnt4, txtCnt5, txtCnt6, txtCnt7}
 
-        ' The button's Tag holds the channel index 0 to 7, so hz is an index into the arrays, not
-        ' a frequency.
-        hz = Short.Parse(CType(sender, Button).Tag.ToString())
+        ' The button's Tag holds the channel index 0 to 7.
+        chIndex = Short.Parse(CType(sender, Button).Tag.ToString())
 
         Dim bRtnVal As Boolean = False
         Dim freq As UInt32, duty As Single, count As Integer
         ' Empty or non-numeric text makes Convert throw a FormatException, which is reported before
         ' the port is opened and before any write.
         Try
-            freq = Convert.ToUInt32(txthz(hz).Text)
-            duty = Convert.ToSingle(dty(hz).Text)
-            count = Convert.ToInt32(pulsecnt(hz).Text)
+            freq = Convert.ToUInt32(txthz(chIndex).Text)
+            duty = Convert.ToSingle(dty(chIndex).Text)
+            count = Convert.ToInt32(pulsecnt(chIndex).Text)
         Catch ex As Exception
             MessageBox.Show(ex.Message)
             Exit Sub
         End Try
         hPort = UART.Open("")
 
-        bRtnVal = PWM.SetPWMFrequency(hPort, slotIndex, hz, freq)
+        bRtnVal = PWM.SetPWMFrequency(hPort, slotIndex, chIndex, freq)
         If bRtnVal = False Then
             Dim dwError As UInt32 = ErrHandling.GetLastError()
             MessageBox.Show(CType(dwError, ErrCode).ToString & vbLf & "Error Code: 0x" & dwError.ToString("X"))
@@ -65,18 +64,18 @@ Public Class Form1
             GoTo CloseConnection
         End If
 
-        bRtnVal = PWM.SetPWMDuty(hPort, slotIndex, hz, duty)
+        bRtnVal = PWM.SetPWMDuty(hPort, slotIndex, chIndex, duty)
 
-        bRtnVal = bRtnVal AndAlso PWM.SetPWMPulseCount(hPort, slotIndex, hz, count)
+        bRtnVal = bRtnVal AndAlso PWM.SetPWMPulseCount(hPort, slotIndex, chIndex, count)
 
         ' Index 0 is "Burst Count" and 1 is "Continuos". With nothing selected, -1 is sent.
-        bRtnVal = bRtnVal AndAlso PWM.SetPWMMode(hPort, slotIndex, hz, CShort(mode(hz).SelectedIndex))
+        bRtnVal = bRtnVal AndAlso PWM.SetPWMMode(hPort, slotIndex, chIndex, CShort(mode(chIndex).SelectedIndex))
         If bRtnVal = False Then
             Dim dwError As UInt32 = ErrHandling.GetLastError()
             MessageBox.Show(CType(dwError, ErrCode).ToString & vbLf & "Error Code: 0x" & dwError.ToString("X"))
         End If
         ' Must run before UART.Close, because it reads through the open hPort.
-        Call GetPWMConfig(hz)
+        Call GetPWMConfig(chIndex)
 
 CloseConnection:
         Call UART.Close(hPort)
@@ -126,17 +125,17 @@ CloseConnection:
         ' before the form's first activation, so loading a state never sends it back.
         If Not Byactivated Then Return
 
-        Dim hz As Short = 0
-        hz = Short.Parse(CType(sender, CheckBox).Tag.ToString())
+        Dim chIndex As Short = 0
+        chIndex = Short.Parse(CType(sender, CheckBox).Tag.ToString())
         Dim bRtnVal As Boolean = False
 
         Dim ckBox As CheckBox = CType(sender, CheckBox)
         Dim oStatusByte As Short = 0
 
         If ckBox.Checked Then
-            pwmStartBit(hz) = 1
+            pwmStartBit(chIndex) = 1
         Else
-            pwmStartBit(hz) = 0
+            pwmStartBit(chIndex) = 0
         End If
 
         Dim l As Integer = 0
