@@ -143,9 +143,7 @@ CloseConnection:
             ' Packs one bit per channel, channel l at bit l. For example, channels 0 and 2 checked
             ' give 1 + 4 = 5.
             oStatusByte = oStatusByte + (pwmStartBit(l) << l)
-            ' Only the increment matters; the Math.Max result is discarded, so this acts as l +=
-            ' 1.
-            Math.Max(System.Threading.Interlocked.Increment(l), l - 1)
+            l += 1
         End While
 
         hPort = UART.Open("")
@@ -210,7 +208,7 @@ CloseConnection:
                 lbD(i).BackColor = Drawing.Color.Gray
             End If
 
-            Math.Max(System.Threading.Interlocked.Increment(i), i - 1)
+            i += 1
         End While
 
     End Sub
