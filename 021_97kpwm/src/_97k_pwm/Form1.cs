@@ -32,8 +32,8 @@ namespace _97k_pwm
         private double interval = 0.5;
         //step by which speed adjustments will be changed for each interval.  1-4095
         private ushort step = 2;
-        //maximum PWM speed.  0-4095
-        private ushort maximum_speed = 2000; 
+        //current PWM speed.  0-4095
+        private ushort speed = 2000; 
         //direction indicator
         private bool increasing = true;  
 
@@ -57,7 +57,7 @@ namespace _97k_pwm
         const int ACCESS_CONTROL_INDEX_ADDRESS = 0;
         const int ACCESS_CONTROL_DATA_ADDRESS = 1;
         /// <summary>
-        /// set_frequency writes both duty-cycle bytes in one two-byte transfer starting at the high
+        /// set_duty_cycle writes both duty-cycle bytes in one two-byte transfer starting at the high
         /// address, with the low address following it.
         /// </summary>
         const int PWM_DUTY_CYCLE_H = 0x46;
@@ -95,7 +95,7 @@ namespace _97k_pwm
             I2C.Write(PWM1_SLAVE_ADDRESS, ACCESS_CONTROL_INDEX_ADDRESS);
             I2C.Write(PWM1_SLAVE_ADDRESS, ACCESS_CONTROL_DATA_ADDRESS); //setting access control mode to slave
 
-            // Outputs stay off from startup until the timer first runs set_frequency.
+            // Outputs stay off from startup until the timer first runs set_duty_cycle.
             I2C.Write(PWM1_SLAVE_ADDRESS, PWM_OUTPUT_CONTROL_ADDRESS);
             I2C.Write(PWM1_SLAVE_ADDRESS, 0); // turn of PWMs
 
@@ -142,51 +142,51 @@ namespace _97k_pwm
         private void pwm_handler(object state)
         {
             
-            set_frequency();
+            set_duty_cycle();
 
-            // Keeps step below maximum_speed, so the ushort subtraction cannot drop below zero.
+            // Keeps step below speed, so the ushort subtraction cannot drop below zero.
             // For example, at 2 with step 2, step becomes 1 and the next value is 1.
-            if (maximum_speed <= step) step = 1;
+            if (speed <= step) step = 1;
             if (1 > step) step = 1;
             if (4095 < step) step = 4095;
 
 
-            if (increasing && maximum_speed < 4095)
+            if (increasing && speed < 4095)
             {
-                maximum_speed = (ushort)Math.Min(maximum_speed + step, 4095);
-                if (4095 <= maximum_speed)
+                speed = (ushort)Math.Min(speed + step, 4095);
+                if (4095 <= speed)
                     increasing = !increasing;
             }
-            else if (!increasing && maximum_speed > 0)
+            else if (!increasing && speed > 0)
             {
-                maximum_speed = (ushort)(maximum_speed - step);
+                speed = (ushort)(speed - step);
 
                 // For a ushort this holds only at exactly 0.
-                if (0 >= maximum_speed)
+                if (0 >= speed)
                     increasing = !increasing;
             } 
         }
 
-        public void set_frequency()
+        public void set_duty_cycle()
         {
        
             ushort pulsewidth_cycle = 0;
 
-            pulsewidth_cycle = maximum_speed;
+            pulsewidth_cycle = speed;
 
 
-            const int PWM_C1_DATA = 0;
-            const int PWM_DUTY_CYCLE_L_DATE = 1;
+            const int PWM_DUTY_CYCLE_H_DATA = 0;
+            const int PWM_DUTY_CYCLE_L_DATA = 1;
 
 
-            buffer_1[PWM_C1_DATA] = (byte)((pulsewidth_cycle >> 4) & 0xFF);
-            buffer_1[PWM_DUTY_CYCLE_L_DATE] = (byte)((pulsewidth_cycle << 4) & 0xF0);
+            buffer_1[PWM_DUTY_CYCLE_H_DATA] = (byte)((pulsewidth_cycle >> 4) & 0xFF);
+            buffer_1[PWM_DUTY_CYCLE_L_DATA] = (byte)((pulsewidth_cycle << 4) & 0xF0);
 
             I2C.WriteFromBuffer(PWM1_SLAVE_ADDRESS, PWM_DUTY_CYCLE_H, 2, buffer_1);
 
 
-            buffer_3[PWM_C1_DATA] = (byte)((pulsewidth_cycle >> 4) & 0xFF);
-            buffer_3[PWM_DUTY_CYCLE_L_DATE] = (byte)((pulsewidth_cycle << 4) & 0xF0);
+            buffer_3[PWM_DUTY_CYCLE_H_DATA] = (byte)((pulsewidth_cycle >> 4) & 0xFF);
+            buffer_3[PWM_DUTY_CYCLE_L_DATA] = (byte)((pulsewidth_cycle << 4) & 0xF0);
 
             I2C.WriteFromBuffer(PWM3_SLAVE_ADDRESS, PWM_DUTY_CYCLE_H, 2, buffer_3);
 
@@ -198,7 +198,7 @@ namespace _97k_pwm
             I2C.Write(PWM3_SLAVE_ADDRESS, (byte)pwm3_Switch);
 
             // Shows the value in the window title, set on the form's own thread.
-            PWM = maximum_speed; // For display speed.
+            PWM = speed; // For display speed.
         }
         private void stop_pwm()
         {
