@@ -119,9 +119,6 @@ namespace _97k_pwm
                 // Disposes any running timer first, so only one timer drives the outputs.
                 stop_pwm();
 
-               
-                TimerCallback timerDelegate = new TimerCallback(pwm_handler);
-               
                 // Create a timer interrupt handle for PWM.
                 timer = new System.Threading.Timer(timerDelegate, null, 0, (int)(interval * 1000));
 
@@ -170,9 +167,7 @@ namespace _97k_pwm
         public void set_duty_cycle()
         {
        
-            ushort pulsewidth_cycle = 0;
-
-            pulsewidth_cycle = speed;
+            ushort pulsewidth_cycle = speed;
 
 
             const int PWM_DUTY_CYCLE_H_DATA = 0;
