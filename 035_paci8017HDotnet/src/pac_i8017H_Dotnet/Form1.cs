@@ -46,11 +46,11 @@ namespace pac_i8017H_Dotnet
 			//
 			for(i=0;i<5;i++)
 			{ 
-			   cboRange.Items.Add((System.Object)typeStr[i]);
+			   cboRange.Items.Add(typeStr[i]);
 			}
 			for(i=0;i<8;i++)
 			{
-				cboSlotIndex.Items.Add((System.Object)slotStr[i]);
+				cboSlotIndex.Items.Add(slotStr[i]);
 			}
 		}
 
