@@ -59,9 +59,9 @@ namespace pac_i8017H_Dotnet
 			int slt_id, range;
 			int  ch_i;
 			short  SEJ=0;
-			short  hex_data=0,  cnt=0;
+			short  hex_data=0,  firmware=0;
 			int  nmax;
-			TextBox[] txtAIii={txtAI00,txtAI01,txtAI02,txtAI03,txtAI04,txtAI05,
+			TextBox[] txtAI={txtAI00,txtAI01,txtAI02,txtAI03,txtAI04,txtAI05,
 								   txtAI06,txtAI07,txtAI08,txtAI09,txtAI10,txtAI11,
 								   txtAI12,txtAI13,txtAI14,txtAI15};
 			//
@@ -76,8 +76,8 @@ namespace pac_i8017H_Dotnet
 			}
 			txtLibVer.Text = string.Format("{0:X4}",pac8017HWNet.pac8017HW.LibVersion()); 
 			txtLibDate.Text = pac8017HWNet.pac8017HW.LibDate();
-			pac8017HWNet.pac8017HW.FirmwareVersion(slt_id, ref cnt); 
-			txtFirmware.Text = string.Format("{0:X4}",cnt);
+			pac8017HWNet.pac8017HW.FirmwareVersion(slt_id, ref firmware); 
+			txtFirmware.Text = string.Format("{0:X4}",firmware);
 			// Read Jump 
 			//  jumper  = 0 , A8017HW is in Differential input mode
 			//  jumper  = 1 , A8017HW is in single-ended input mode 
@@ -88,7 +88,7 @@ namespace pac_i8017H_Dotnet
 			txtJumper.Text = jumperStr[SEJ];
 
 			// Single-ended wiring gives 16 channels and differential gives 8; nmax also bounds the
-			// txtAIii index, which has 16 boxes.
+			// txtAI index, which has 16 boxes.
 			if(SEJ == 1)
 				nmax = 16;
 			else
@@ -119,7 +119,7 @@ namespace pac_i8017H_Dotnet
 					pac8017HWNet.pac8017HW.ReadAI(slt_id, ch_i, range, ref volt); 
 					// For example, 1.5 V shows as "01.500" and -2.25 V as "-02.250".
 					valueS = string.Format("{0:00.000}", volt);
-					txtAIii[ch_i].Text = valueS;
+					txtAI[ch_i].Text = valueS;
 				}
 				else
 				{
@@ -127,7 +127,7 @@ namespace pac_i8017H_Dotnet
 					// X4 on a negative short prints its two's-complement bits, so -1 shows as
 					// "FFFF".
 					valueS = string.Format("{0:X4}",hex_data);
-					txtAIii[ch_i].Text = valueS;
+					txtAI[ch_i].Text = valueS;
 				}
 		   }
 		}
