@@ -903,10 +903,10 @@ namespace pac_i8172AI
 
         private void btnAIHex_Click(object sender, EventArgs e)
         {
-            short k = 0;
+            short hex = 0;
             short nvFlag = -1;
             short setCh = 0;
-            short val = -1;
+            short retVal = -1;
             float floatVal = 0;
             int chCount = 8;
             short i;
@@ -922,13 +922,13 @@ namespace pac_i8172AI
             RConfigs = new short[16];
             AIdata = new short[16];
 
-            int offline;
+            int online;
             int start = Environment.TickCount;
 
             // Only a return of 1 counts as Online; any other value is shown as Offline. This
             // status check does not stop the read loop that follows.
-            offline = pac8172WNet.pac8172W.ReadInputGroupStatus(slotIndex, port, group);
-            if (offline == 1)
+            online = pac8172WNet.pac8172W.ReadInputGroupStatus(slotIndex, port, group);
+            if (online == 1)
             {
                 lbGroupStatus.Text = "Online";
             }
@@ -978,11 +978,11 @@ namespace pac_i8172AI
             // up and the boxes keep their old values.
             do
             {
-                val = pac8172WNet.pac8172W.ReadAIHex(slotIndex, port, group, bitMode, ref setCh, ref k);
-                if (val >= 0)
+                retVal = pac8172WNet.pac8172W.ReadAIHex(slotIndex, port, group, bitMode, ref setCh, ref hex);
+                if (retVal >= 0)
                 {
                     nvFlag = 1;
-                    AIdata[setCh] = k;
+                    AIdata[setCh] = hex;
                     cflag[setCh]++;
 
                 }
@@ -1044,7 +1044,7 @@ namespace pac_i8172AI
 
         private void btnAICh_Click(object sender, EventArgs e)
         {
-            short retVal, kData, ch;
+            short retVal, i, ch;
             short[] RConfigs;
             float fData = 0;
             int CHCount = 8;
@@ -1062,15 +1062,15 @@ namespace pac_i8172AI
                 CHCount = 16;
             }
 
-            for (kData = 0; kData < CHCount; kData++)
+            for (i = 0; i < CHCount; i++)
             {
-                if (cboType[kData].SelectedIndex == 7)
+                if (cboType[i].SelectedIndex == 7)
                 {
-                    RConfigs[kData] = 26;
+                    RConfigs[i] = 26;
                 }
                 else
                 {
-                    RConfigs[kData] = (short)(cboType[kData].SelectedIndex + 7);
+                    RConfigs[i] = (short)(cboType[i].SelectedIndex + 7);
                 }
 
             }
@@ -1090,7 +1090,7 @@ namespace pac_i8172AI
 
         private void btnAIAll_Click(object sender, EventArgs e)
         {
-            short retVal, kData, ch;
+            short retVal, i, ch;
             short[] RConfigs;
             float[] fData;
             short CHCount = 8;
@@ -1109,15 +1109,15 @@ namespace pac_i8172AI
                 CHCount = 16;
             }
 
-            for (kData = 0; kData < CHCount; kData++)
+            for (i = 0; i < CHCount; i++)
             {
-                if (cboType[kData].SelectedIndex == 7)
+                if (cboType[i].SelectedIndex == 7)
                 {
-                    RConfigs[kData] = 26;
+                    RConfigs[i] = 26;
                 }
                 else
                 {
-                    RConfigs[kData] = (short)(cboType[kData].SelectedIndex + 7);
+                    RConfigs[i] = (short)(cboType[i].SelectedIndex + 7);
                 }
 
             }
