@@ -73,7 +73,7 @@ namespace pac_i8172AI
         private void btnAIHex_Click(object sender, EventArgs e)
         {
             short stat;
-            short idxCh = -1;            
+            short complete = -1;            
             short i, m;           
 
             short[] cntInput = new short[16];
@@ -142,7 +142,7 @@ namespace pac_i8172AI
                 {
                     // This marks the round as complete. The check below sets it back to -1 if any
                     // channel still has a count of zero.
-                    idxCh = 1;
+                    complete = 1;
                     // ioNum says which channel the value belongs to. A repeated channel overwrites
                     // its earlier value, and the count only marks that it has been seen.
                     inHex[ioNum] = inHex0;
@@ -153,12 +153,12 @@ namespace pac_i8172AI
                 {
                     if (cntInput[m] == 0)
                     {
-                        idxCh = -1;
+                        complete = -1;
                         break;
                     }
                 }
 
-                if (idxCh == 1)
+                if (complete == 1)
                 {
                     for (m = 0; m < maxCh; m++)
                     {
