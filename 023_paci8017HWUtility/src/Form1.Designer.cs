@@ -1486,15 +1486,15 @@ namespace pac_i8017HW_Utility
         {
             int rc = -1;
             Int16 firmware = 0;
-            Int16 gcl;
+            Int16 libVersion;
             UInt16 gain = 0;
             Int16 offset = 0;
             rc = pac8017HW.Init((Int16)cboSlot.SelectedIndex);
             if (rc == 0)
             {
                 slotIndex = (Int16)cboSlot.SelectedIndex;
-                gcl = pac8017HW.LibVersion();
-                lbVer.Text = gcl.ToString("X");
+                libVersion = pac8017HW.LibVersion();
+                lbVer.Text = libVersion.ToString("X");
                 gain = 0;
                 offset = 0;
                 pac8017HW.FirmwareVersion((int)slotIndex, ref firmware);
@@ -1564,7 +1564,7 @@ namespace pac_i8017HW_Utility
         private void btnRefresh_Click(object sender, EventArgs e)
         {
             Int16 firmware = 0;
-            Int16 gcl;
+            Int16 libVersion;
             Int16 i;
             Label[] lbgain = new Label[5] { lbGain0, lbGain1,lbGain2,lbGain3,lbGain4 };
             Label[] lboffset = new Label[5] { lbOffset0,lbOffset1,lbOffset2,lbOffset3,lbOffset4};
@@ -1576,8 +1576,8 @@ namespace pac_i8017HW_Utility
               return;
             }
             slotIndex = (Int16)cboSlot.SelectedIndex;
-            gcl = pac8017HW.LibVersion();
-            lbVer.Text = gcl.ToString("X");
+            libVersion = pac8017HW.LibVersion();
+            lbVer.Text = libVersion.ToString("X");
             gain = 0;
             offset = 0;
             pac8017HW.FirmwareVersion((int)slotIndex, ref firmware);
