@@ -1489,7 +1489,7 @@ namespace pac_i8017HW_Utility
             Int16 libVersion;
             UInt16 gain = 0;
             Int16 offset = 0;
-            rc = pac8017HW.Init((Int16)cboSlot.SelectedIndex);
+            rc = pac8017HW.Init(cboSlot.SelectedIndex);
             if (rc == 0)
             {
                 slotIndex = (Int16)cboSlot.SelectedIndex;
@@ -1497,11 +1497,11 @@ namespace pac_i8017HW_Utility
                 lbVer.Text = libVersion.ToString("X");
                 gain = 0;
                 offset = 0;
-                pac8017HW.FirmwareVersion((int)slotIndex, ref firmware);
+                pac8017HW.FirmwareVersion(slotIndex, ref firmware);
                 lbFirm1.Text = firmware.ToString();
                 gain = 0;
                 offset = 0;
-                pac8017HW.SingleEndJumper((int)slotIndex, ref jumper);
+                pac8017HW.SingleEndJumper(slotIndex, ref jumper);
                 lbJumper.Text = SingleEndedStr[jumper];
                 if (jumper == 0)
                 {
@@ -1513,27 +1513,27 @@ namespace pac_i8017HW_Utility
                 }
                 gain = 0;
                 offset = 0;
-                pac8017HW.GainOffset_Info((int)slotIndex, (Int16)(0), ref gain, ref offset);
+                pac8017HW.GainOffset_Info(slotIndex, 0, ref gain, ref offset);
                 lbGain0.Text = gain.ToString();
                 lbOffset0.Text = offset.ToString();
                 gain = 0;
                 offset = 0;
-                pac8017HW.GainOffset_Info((int)slotIndex, (Int16)(1), ref gain, ref offset);
+                pac8017HW.GainOffset_Info(slotIndex, 1, ref gain, ref offset);
                 lbGain1.Text = gain.ToString();
                 lbOffset1.Text = offset.ToString();
                 gain = 0;
                 offset = 0;
-                pac8017HW.GainOffset_Info((int)slotIndex, (Int16)(2), ref gain, ref offset);
+                pac8017HW.GainOffset_Info(slotIndex, 2, ref gain, ref offset);
                 lbGain2.Text = gain.ToString();
                 lbOffset2.Text = offset.ToString();
                 gain = 0;
                 offset = 0;
-                pac8017HW.GainOffset_Info((int)slotIndex, (Int16)(3), ref gain, ref offset);
+                pac8017HW.GainOffset_Info(slotIndex, 3, ref gain, ref offset);
                 lbGain3.Text = gain.ToString();
                 lbOffset3.Text = offset.ToString();
                 gain = 0;
                 offset = 0;
-                pac8017HW.GainOffset_Info((int)slotIndex, (Int16)(4), ref gain, ref offset);
+                pac8017HW.GainOffset_Info(slotIndex, 4, ref gain, ref offset);
                 lbGain4.Text = gain.ToString();
                 lbOffset4.Text = offset.ToString();
             }//if open ok
@@ -1570,7 +1570,7 @@ namespace pac_i8017HW_Utility
             Label[] lboffset = new Label[5] { lbOffset0,lbOffset1,lbOffset2,lbOffset3,lbOffset4};
             UInt16 gain = 0;
             Int16 offset = 0;
-            if (pac8017HW.Init((Int16)cboSlot.SelectedIndex) != 0)
+            if (pac8017HW.Init(cboSlot.SelectedIndex) != 0)
             {
               System.Windows.Forms.MessageBox.Show("I-801HW is not at slot "+cboSlot.SelectedIndex.ToString());
               return;
@@ -1580,18 +1580,18 @@ namespace pac_i8017HW_Utility
             lbVer.Text = libVersion.ToString("X");
             gain = 0;
             offset = 0;
-            pac8017HW.FirmwareVersion((int)slotIndex, ref firmware);
+            pac8017HW.FirmwareVersion(slotIndex, ref firmware);
             lbFirm1.Text = firmware.ToString();
             gain = 0;
             offset = 0;
-            pac8017HW.SingleEndJumper((int)slotIndex, ref jumper);
+            pac8017HW.SingleEndJumper(slotIndex, ref jumper);
             lbJumper.Text = SingleEndedStr[jumper];
             maxCh = (short)(jumper == 0 ? 8 : 16);
             for (i = 0; i < 5; i++)
             {
             gain = 0;
             offset = 0;
-            pac8017HW.GainOffset_Info((int)slotIndex, (Int16)(i), ref gain, ref offset);
+            pac8017HW.GainOffset_Info(slotIndex, i, ref gain, ref offset);
             lbgain[i].Text = gain.ToString();
             lboffset[i].Text = offset.ToString();
             }
@@ -1739,7 +1739,7 @@ namespace pac_i8017HW_Utility
                 T1 = Form1.GetTickCount();
                 for (j = 0; j < cnt; j++)
                 {
-                    pac8017HW.ReadAIHex((int)slotIndex, (Int16)(j % maxCh), (int)gain, ref firstHexData);
+                    pac8017HW.ReadAIHex(slotIndex, j % maxCh, gain, ref firstHexData);
                     hArr[j] = firstHexData;
                 }
                 T2 = Form1.GetTickCount() - T1;
@@ -1752,7 +1752,7 @@ namespace pac_i8017HW_Utility
 
                 for (j = 0; j < cnt; j++)
                 {
-                    pac8017HW.ReadAI((int)slotIndex, (Int16)(j % maxCh), (int)gain, ref firstFloatData);
+                    pac8017HW.ReadAI(slotIndex, j % maxCh, gain, ref firstFloatData);
                     fArr[j] = firstFloatData;
 
                 }
