@@ -328,7 +328,7 @@ namespace pac_i9017_15
         }
 
         /// <summary>
-        /// Runs on the UI thread from a selection handler. It resets the volt max/min pair and
+        /// Runs on the UI thread from a selection handler. It reseeds the max/min arrays and
         /// starts RunMonitor, which does not return until runFlag is cleared. A later call arrives
         /// through DoEvents inside that loop and nests a fresh loop within it.
         /// </summary>
