@@ -212,7 +212,7 @@ namespace pac_i9017_15
                 if (jumper==0)
                     maxCh = 15;
                 else
-                    maxCh = 30;
+                    maxCh = nAI;
                 hasIO = true;
                 cboInputType.SelectedIndex = jumper;
 
