@@ -14,12 +14,12 @@ namespace pac_i9093Net
         // 取得 Library 版本
         public static short LibVersion()
         {
-            return(LANNOTRA.pac_i9093_GetLibVersion());
+            return(NativeMethods.pac_i9093_GetLibVersion());
         }
         //取得韌體版本
         public static short FirmwareVersion(int slot)
         {
-            return(LANNOTRA.pac_i9093_GetFirmwareVersion(slot));
+            return(NativeMethods.pac_i9093_GetFirmwareVersion(slot));
         }
 
         // 取得API函式庫的release日期
@@ -31,7 +31,7 @@ namespace pac_i9093Net
             byte[] pac9093LibDate = new byte[32];
             // The buffer is passed as a byte array so the native function can write the date bytes
             // in place. Any bytes it leaves untouched stay zero.
-            LANNOTRA.pac_i9093_GetLibDate(pac9093LibDate);
+            NativeMethods.pac_i9093_GetLibDate(pac9093LibDate);
             // The driver fills the buffer with ASCII bytes, so they are decoded here instead of
             // being used as a .NET string.
             return (AscArr2Str(pac9093LibDate));
@@ -48,7 +48,7 @@ namespace pac_i9093Net
             Console.WriteLine("dotnet 9093");
             // Initialization is per slot. Other calls on the same slot expect it to have run
             // first, and its status should equal ERR_NoError.
-            return (LANNOTRA.pac_i9093_Init(slot));
+            return (NativeMethods.pac_i9093_Init(slot));
         }
         #endregion
 
@@ -65,7 +65,7 @@ namespace pac_i9093Net
         {
             // The mode number is passed straight to the driver. An unsupported value is reported
             // only through the returned status.
-            return (LANNOTRA.pac_i9093_SetMode(Slot, Channel, Mode));
+            return (NativeMethods.pac_i9093_SetMode(Slot, Channel, Mode));
         }
 
         /// <summary>
@@ -78,7 +78,7 @@ namespace pac_i9093Net
         public static Int16 ReadChannelMode(int Slot, int Channel, ref int Mode)
         {
             // Mode is an in/out ref. It holds the driver's value only when the call succeeds.
-            return (LANNOTRA.pac_i9093_GetMode(Slot, Channel, ref Mode));
+            return (NativeMethods.pac_i9093_GetMode(Slot, Channel, ref Mode));
         }
         #endregion
 
@@ -94,7 +94,7 @@ namespace pac_i9093Net
         public static Int16 ReadXor(int Slot, int Channel, ref int XorReg)
         {
             // XorReg receives the channel's current XOR setting from the driver.
-            return (LANNOTRA.pac_i9093_GetXOR(Slot, Channel, ref XorReg));
+            return (NativeMethods.pac_i9093_GetXOR(Slot, Channel, ref XorReg));
         }
 
         /// <summary>
@@ -103,7 +103,7 @@ namespace pac_i9093Net
         /// </summary>
         public static Int16 SetXor(int Slot, int Channel, int XorReg)
         {
-            return (LANNOTRA.pac_i9093_SetXOR(Slot, Channel, XorReg));
+            return (NativeMethods.pac_i9093_SetXOR(Slot, Channel, XorReg));
         }
         #endregion
 
@@ -119,7 +119,7 @@ namespace pac_i9093Net
         public static Int16 SetPreset(int Slot, int Channel, int Preset)
         {
             // Stores the channel's preset value in the driver. GetPreset reads it back.
-            return (LANNOTRA.pac_i9093_SetPresetValue(Slot, Channel, Preset));
+            return (NativeMethods.pac_i9093_SetPresetValue(Slot, Channel, Preset));
         }
 
         /// <summary>
@@ -128,7 +128,7 @@ namespace pac_i9093Net
         /// </summary>
         public static Int16 GetPreset(int Slot, int Channel, ref int Preset)
         {
-            return (LANNOTRA.pac_i9093_GetPresetValue(Slot, Channel, ref Preset));
+            return (NativeMethods.pac_i9093_GetPresetValue(Slot, Channel, ref Preset));
         }
         #endregion
 
@@ -145,12 +145,12 @@ namespace pac_i9093Net
         public static Int16 SetLowPassFilter(int Slot, int Channel, int filter)
         {
             // The filter setting is passed as an int with no range check on this side.
-            return (LANNOTRA.pac_i9093_SetLowPassFilter(Slot, Channel, filter));
+            return (NativeMethods.pac_i9093_SetLowPassFilter(Slot, Channel, filter));
         }
 
         public static Int16 GetLowPassFilter(int Slot, int Channel, ref int filter)
         {
-            return (LANNOTRA.pac_i9093_GetLowPassFilter(Slot, Channel, ref filter));
+            return (NativeMethods.pac_i9093_GetLowPassFilter(Slot, Channel, ref filter));
         }
 
         #endregion
@@ -170,7 +170,7 @@ namespace pac_i9093Net
             Int32 encoderValue = 0;
             // The count is a signed 32-bit value, so a position below zero reads back as a
             // negative number.
-            Int16 iret = LANNOTRA.pac_i9093_Read32BitEncoder(Slot, Channel,ref encoderValue);
+            Int16 iret = NativeMethods.pac_i9093_Read32BitEncoder(Slot, Channel,ref encoderValue);
             // The types already match, so this cast does not change the value. The caller's
             // variable receives whatever the driver left in the local, even when iret reports an
             // error.
@@ -188,7 +188,7 @@ namespace pac_i9093Net
         {
             // The driver returns a status for this call, but this method does not pass it on.
             // Callers cannot tell whether the reset succeeded.
-            LANNOTRA.pac_i9093_ResetEncoder(Slot, Channel);
+            NativeMethods.pac_i9093_ResetEncoder(Slot, Channel);
         }
 
         /// <summary>
@@ -204,7 +204,7 @@ namespace pac_i9093Net
         {
              // The three ref arguments are written in A, B, C order, matching the native
              // signature. Their positions must stay in that order.
-             return (LANNOTRA.pac_i9093_GetLineStatus(Slot, Channel, ref A_Status, ref B_Status, ref C_Status));
+             return (NativeMethods.pac_i9093_GetLineStatus(Slot, Channel, ref A_Status, ref B_Status, ref C_Status));
         }
 
         /// <summary>
@@ -217,7 +217,7 @@ namespace pac_i9093Net
         {
              // The driver's status is dropped here as well. C_Status may keep its incoming value
              // if the read fails.
-             LANNOTRA.pac_i9093_GetIndex(Slot, Channel, ref C_Status);
+             NativeMethods.pac_i9093_GetIndex(Slot, Channel, ref C_Status);
         }
 
 
@@ -232,7 +232,7 @@ namespace pac_i9093Net
         {
             // The latched count comes back as a 32-bit value through Data32. Use it only when the
             // returned status is ERR_NoError.
-            return (LANNOTRA.pac_i9093_ReadLatchedPosition(slot, ch, ref Data32));
+            return (NativeMethods.pac_i9093_ReadLatchedPosition(slot, ch, ref Data32));
         }
 
         /// <summary>
@@ -246,7 +246,7 @@ namespace pac_i9093Net
         {
             // NextPosition applies to the Edge and Level modes, as the summary above says.
             // ClearNextPosition resets it.
-            return (LANNOTRA.pac_i9093_ReadNextPosition(slot, ch, ref Data32));
+            return (NativeMethods.pac_i9093_ReadNextPosition(slot, ch, ref Data32));
         }
         #endregion
 
@@ -262,7 +262,7 @@ namespace pac_i9093Net
         {
             // The mode is a single byte in the native signature, so values above 255 cannot be
             // expressed.
-            return (LANNOTRA.pac_i9093_SetExTrigMode(slot, ch, Mode));
+            return (NativeMethods.pac_i9093_SetExTrigMode(slot, ch, Mode));
         }
 
         /// <summary>
@@ -274,7 +274,7 @@ namespace pac_i9093Net
         /// <returns name="">return(成功時回傳值 = ERR_NoError)</returns>
         public static Int16 GetExTrigMode(int slot, int ch, ref byte Mode)
         {
-            return (LANNOTRA.pac_i9093_GetExTrigMode(slot, ch, ref Mode));
+            return (NativeMethods.pac_i9093_GetExTrigMode(slot, ch, ref Mode));
         }
 
         /// <summary>
@@ -287,7 +287,7 @@ namespace pac_i9093Net
         {
             // The edge setting applies to the whole slot, not to one channel, so it takes no
             // channel argument.
-            return (LANNOTRA.pac_i9093_SetExSignal(slot, Edge));
+            return (NativeMethods.pac_i9093_SetExSignal(slot, Edge));
         }
 
         /// <summary>
@@ -298,7 +298,7 @@ namespace pac_i9093Net
         /// <returns name="">return(成功時回傳值 = ERR_NoError)</returns>
         public static Int16 GetExSignal(int slot, ref byte Edge)
         {
-            return (LANNOTRA.pac_i9093_GetExSignal(slot, ref Edge));
+            return (NativeMethods.pac_i9093_GetExSignal(slot, ref Edge));
         }
 
 
@@ -313,7 +313,7 @@ namespace pac_i9093Net
         {
             // The first trigger position is a signed 32-bit count, on the same scale as the
             // encoder value.
-            return (LANNOTRA.pac_i9093_SetFirstTrigPosition(slot, ch, Position));
+            return (NativeMethods.pac_i9093_SetFirstTrigPosition(slot, ch, Position));
         }
 
         /// <summary>
@@ -325,7 +325,7 @@ namespace pac_i9093Net
         /// <returns name="">return(成功時回傳值 = ERR_NoError)</returns>
         public static Int16 GetFirstTrigPosition(int slot, int ch, ref int Position)
         {
-            return (LANNOTRA.pac_i9093_GetFirstTrigPosition(slot, ch, ref Position));
+            return (NativeMethods.pac_i9093_GetFirstTrigPosition(slot, ch, ref Position));
         }
 
         /// <summary>
@@ -337,7 +337,7 @@ namespace pac_i9093Net
         {
             // The distance is passed to the driver unchanged. How it relates to the first trigger
             // position is decided natively.
-            return (LANNOTRA.pac_i9093_SetTrigDistance(slot, ch, Distance));
+            return (NativeMethods.pac_i9093_SetTrigDistance(slot, ch, Distance));
         }
 
         /// <summary>
@@ -349,7 +349,7 @@ namespace pac_i9093Net
         /// <returns name="">return(成功時回傳值 = ERR_NoError)</returns>
         public static Int16 GetTrigDistance(int slot, int ch, ref int Distance)
         {
-            return (LANNOTRA.pac_i9093_GetTrigDistance(slot, ch, ref Distance));
+            return (NativeMethods.pac_i9093_GetTrigDistance(slot, ch, ref Distance));
         }
 
         /// <summary>
@@ -363,7 +363,7 @@ namespace pac_i9093Net
         {
             // The steps value is a byte, which matches the documented 0 to 255 range, so the type
             // itself rules out larger values.
-            return (LANNOTRA.pac_i9093_SetPreTriggerSteps(slot, ch, Steps));
+            return (NativeMethods.pac_i9093_SetPreTriggerSteps(slot, ch, Steps));
         }
 
         /// <summary>
@@ -375,7 +375,7 @@ namespace pac_i9093Net
         /// <returns name="">return(成功時回傳值 = ERR_NoError)</returns>
         public static Int16 GetPreTriggerSteps(int slot, int ch, ref byte Steps)
         {
-            return (LANNOTRA.pac_i9093_GetPreTriggerSteps(slot, ch, ref Steps));
+            return (NativeMethods.pac_i9093_GetPreTriggerSteps(slot, ch, ref Steps));
         }
 
         /// <summary>
@@ -389,7 +389,7 @@ namespace pac_i9093Net
         {
             // Use 0 to disable and 1 to enable trigger output on this channel, as documented
             // above.
-            return (LANNOTRA.pac_i9093_ConfigTriggerOut(slot, ch, enStatus));
+            return (NativeMethods.pac_i9093_ConfigTriggerOut(slot, ch, enStatus));
         }
 
         /// <summary>
@@ -401,7 +401,7 @@ namespace pac_i9093Net
         /// <returns name="">return(成功時回傳值 = ERR_NoError)</returns>
         public static Int16 GetTriggerOutConfig(int slot, int ch, ref byte enStatus)
         {
-            return (LANNOTRA.pac_i9093_GetTriggerOutConfig(slot, ch, ref enStatus));
+            return (NativeMethods.pac_i9093_GetTriggerOutConfig(slot, ch, ref enStatus));
         }
 
         /// <summary>
@@ -415,7 +415,7 @@ namespace pac_i9093Net
         {
             // Clears the pending next position, so that neither the first nor the second trigger
             // counts as having occurred.
-            return (LANNOTRA.pac_i9093_ClearNextPosition(slot, ch));
+            return (NativeMethods.pac_i9093_ClearNextPosition(slot, ch));
         }
 
         #endregion
@@ -454,7 +454,7 @@ namespace pac_i9093Net
         /// stack at call time. It is private, so callers reach the driver only through the wrappers
         /// above.
         /// </summary>
-        private class LANNOTRA
+        private class NativeMethods
         {
             #region I-9093 DLL Dependency
 
