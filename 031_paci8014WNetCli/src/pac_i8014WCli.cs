@@ -8,11 +8,11 @@ namespace pac_i8014WNetCli {
         /// receive the values the driver writes back.
         /// </summary>
         public static void LoadDefaultSetting(short slot, short gain, ref ushort gainValue, ref short offsetValue, short RegistryType) {
-            LANNOTRA.pac_i8014W_LoadDefaultSetting(slot, gain, ref gainValue, ref offsetValue, RegistryType);
+            NativeMethods.pac_i8014W_LoadDefaultSetting(slot, gain, ref gainValue, ref offsetValue, RegistryType);
         }
 
         public static void RecoverDefaultSetting(short slot) {
-            LANNOTRA.pac_i8014W_RecoverDefaultSetting(slot);
+            NativeMethods.pac_i8014W_RecoverDefaultSetting(slot);
         }
 
         /// <summary>
@@ -20,18 +20,18 @@ namespace pac_i8014WNetCli {
         /// applied to it for this slot; the driver's short result is ignored here.
         /// </summary>
         public static void SetGainOffset_Info(short slot, short Gain, ushort GainValue, short offsetValue) {
-            LANNOTRA.pac_i8014W_SetGainOffset_Info(slot, Gain, GainValue, offsetValue);
+            NativeMethods.pac_i8014W_SetGainOffset_Info(slot, Gain, GainValue, offsetValue);
         }
 
         public static void SetChannelGain(short slot, short ch, short Gain) {
-            LANNOTRA.pac_i8014W_SetChannelGain(slot, ch, Gain);
+            NativeMethods.pac_i8014W_SetChannelGain(slot, ch, Gain);
         }
 
         /// <summary>
         /// P/Invoke declarations mirror the native export signatures exactly; changing a parameter
         /// type or order breaks marshalling.
         /// </summary>
-        private class LANNOTRA {
+        private class NativeMethods {
             [DllImport("pac_i8014W.dll")]
             public static extern short pac_i8014W_SaveDefaultSetting(short slot, short Gain, ushort GainValue, short OffsetValue, short RegistorType);
             [DllImport("pac_i8014W.dll")]
