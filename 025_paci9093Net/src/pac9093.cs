@@ -171,10 +171,9 @@ namespace pac_i9093Net
             // The count is a signed 32-bit value, so a position below zero reads back as a
             // negative number.
             Int16 iret = NativeMethods.pac_i9093_Read32BitEncoder(Slot, Channel,ref encoderValue);
-            // The types already match, so this cast does not change the value. The caller's
-            // variable receives whatever the driver left in the local, even when iret reports an
-            // error.
-            EncoderVal = (Int32)encoderValue;
+            // The caller's variable receives whatever the driver left in the local, even when iret
+            // reports an error.
+            EncoderVal = encoderValue;
             // The driver status is returned as is. Check it before trusting EncoderVal.
             return iret;
         }
