@@ -1717,8 +1717,8 @@ namespace pac_i8017HW_Utility
             TextBox[] txtDeltaArr = new TextBox[16] {txtDelta0, txtDelta1, txtDelta2, txtDelta3, txtDelta4, txtDelta5, txtDelta6, txtDelta7,
             txtDelta8, txtDelta9, txtDelta10, txtDelta11, txtDelta12, txtDelta13, txtDelta14, txtDelta15};
             Int32 j;
-            float firstFloatData = (float)0.0;
-            Int16 firstHexData = 0;
+            float floatData = (float)0.0;
+            Int16 hexData = 0;
 
 
 
@@ -1739,8 +1739,8 @@ namespace pac_i8017HW_Utility
                 T1 = Form1.GetTickCount();
                 for (j = 0; j < cnt; j++)
                 {
-                    pac8017HW.ReadAIHex(slotIndex, j % maxCh, gain, ref firstHexData);
-                    hArr[j] = firstHexData;
+                    pac8017HW.ReadAIHex(slotIndex, j % maxCh, gain, ref hexData);
+                    hArr[j] = hexData;
                 }
                 T2 = Form1.GetTickCount() - T1;
             }
@@ -1752,8 +1752,8 @@ namespace pac_i8017HW_Utility
 
                 for (j = 0; j < cnt; j++)
                 {
-                    pac8017HW.ReadAI(slotIndex, j % maxCh, gain, ref firstFloatData);
-                    fArr[j] = firstFloatData;
+                    pac8017HW.ReadAI(slotIndex, j % maxCh, gain, ref floatData);
+                    fArr[j] = floatData;
 
                 }
                 T2 = Form1.GetTickCount() - T1;
